@@ -4,7 +4,7 @@ Option Strict On
 ''' Holds user message texts in simplified Chinese, traditional Chinese and English, looked up
 ''' through info_Text.
 ''' </summary>
-Module Mod_Define
+Public Module Mod_Define
 
     ''' <summary>
     ''' Position n holds the text for info_Text value n. All three arrays must keep the same length

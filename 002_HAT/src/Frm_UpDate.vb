@@ -1,4 +1,4 @@
-Imports System.Text.RegularExpressions
+﻿Imports System.Text.RegularExpressions
 Imports System.Xml
 Imports NorleNix
 
@@ -14,7 +14,7 @@ Public Class Frm_UpDate
 
     Public ChkType_Result() As String = {"有最新版本是否更新?", "您的测试软件已经是最新版本!", "您的版本号有误，请通知厂商！", "版本号有误，请通知厂商！"}
     Private Sub Linguister()
-        If Common.Language = Common._Language.Chinese Then
+        If Common.Language = Common._Language.简体中文 Then
             Button1.Text = "升级"
             If Define.Click_OnLineUpdate = True Then
                 Button2.Text = "取消"
@@ -23,7 +23,7 @@ Public Class Frm_UpDate
             End If
             CheckBox1.Text = "以后不再提醒"
             Me.Text = "检测更新"
-        ElseIf Common.Language = Common._Language.Traditional Then
+        ElseIf Common.Language = Common._Language.繁体中文 Then
             Button1.Text = "升級"
             If Define.Click_OnLineUpdate = True Then
                 Button2.Text = "取消"
@@ -47,6 +47,11 @@ Public Class Frm_UpDate
         PictureBox1.Controls.Add(LinkLabel1)
         If Define.Click_OnLineUpdate = False Then
             ReadInitValue()
+        End If
+        If UpdateHost <> "" Then '更新服务器
+            httpIP_Ping = UpdateHost.Split(":"c)(0)
+            httpURL_XML = httpURL_XML.Replace("www.vendor.example", UpdateHost)
+            httpURL_Exe = httpURL_Exe.Replace("www.vendor.example", UpdateHost)
         End If
         Linguister()
         CheckForUpdate()
@@ -97,9 +102,9 @@ Public Class Frm_UpDate
 
             CheckInfo = ChkVersionType(Ver1, NetVersion)
             If CheckInfo = 0 Then
-                If Common.Language = Common._Language.Chinese Then
+                If Common.Language = Common._Language.简体中文 Then
                     Label1.Text = "当前版本:V" & Ver1 & vbCrLf & "最新版本:" & NetVersion
-                ElseIf Common.Language = Common._Language.Traditional Then
+                ElseIf Common.Language = Common._Language.繁体中文 Then
                     Label1.Text = "當前版本:V" & Ver1 & vbCrLf & "最新版本:" & NetVersion
                 Else
                     Label1.Text = "Current Version:V" & Ver1 & vbCrLf & "Latest  Version:" & NetVersion
@@ -117,19 +122,19 @@ Public Class Frm_UpDate
             Net_Info = ReadInformation()
             Select Case Net_Info
                 Case ReturnInfo.网络连接失败
-                    Label1.Text = Info(ParaSet.info_Text.网络检测失败)
+                    Label1.Text = Info(Mod_Define.info_Text.网络检测失败)
                     Button1.Enabled = False
                     Exit Sub
                 Case ReturnInfo.软件还未上传
-                    Label1.Text = Info(ParaSet.info_Text.该型号控制器的测试软件尚未上传)
+                    Label1.Text = Info(Mod_Define.info_Text.该型号控制器的测试软件尚未上传)
                     Button1.Enabled = False
                     Exit Sub
                 Case ReturnInfo.文件格式错误
-                    Label1.Text = Info(ParaSet.info_Text.文件错误请与厂家联系)
+                    Label1.Text = Info(Mod_Define.info_Text.文件错误请与厂家联系)
                     Button1.Enabled = False
                     Exit Sub
                 Case ReturnInfo.网络连接超时
-                    Label1.Text = Info(ParaSet.info_Text.网络连接超时)
+                    Label1.Text = Info(Mod_Define.info_Text.网络连接超时)
                     Button1.Enabled = False
                     Exit Sub
                 Case Else
@@ -141,9 +146,9 @@ Public Class Frm_UpDate
             Select Case Index
                 Case 0 '有新版本
                     Button1.Enabled = True
-                    If Common.Language = Common._Language.Chinese Then
+                    If Common.Language = Common._Language.简体中文 Then
                         Label1.Text = "当前版本:V" & Ver1 & vbCrLf & "最新版本:" & NetVersion
-                    ElseIf Common.Language = Common._Language.Traditional Then
+                    ElseIf Common.Language = Common._Language.繁体中文 Then
                         Label1.Text = "當前版本:V" & Ver1 & vbCrLf & "最新版本:" & NetVersion
                     Else
                         Label1.Text = "Current Version:V" & Ver1 & vbCrLf & "Latest  Version:" & NetVersion
@@ -151,9 +156,9 @@ Public Class Frm_UpDate
                 Case 1 '已经是最新版本
                     TreeView1.Nodes.Clear()
                     Button1.Enabled = False
-                    If Common.Language = Common._Language.Chinese Then
+                    If Common.Language = Common._Language.简体中文 Then
                         Label1.Text = "当前版本:V" & Ver1 & vbCrLf & "您的测试软件已经是最新版本!"
-                    ElseIf Common.Language = Common._Language.Traditional Then
+                    ElseIf Common.Language = Common._Language.繁体中文 Then
                         Label1.Text = "當前版本:V" & Ver1 & vbCrLf & "您的測試軟件已經是最新版本!"
                     Else
                         Label1.Text = "Current Version:V" & Ver1 & vbCrLf & "Your test software is the latest version!"
@@ -161,9 +166,9 @@ Public Class Frm_UpDate
                 Case 2 '当前版本号有误
                     TreeView1.Nodes.Clear()
                     Button1.Enabled = False
-                    If Common.Language = Common._Language.Chinese Then
+                    If Common.Language = Common._Language.简体中文 Then
                         Label1.Text = "您的版本号有误，请通知厂商！"
-                    ElseIf Common.Language = Common._Language.Traditional Then
+                    ElseIf Common.Language = Common._Language.繁体中文 Then
                         Label1.Text = "您的版本號有誤，請通知廠商！"
                     Else
                         Label1.Text = "The version is wrong,inform the manufacturer  please!"
@@ -171,9 +176,9 @@ Public Class Frm_UpDate
                 Case 3 '最新版本号有误
                     TreeView1.Nodes.Clear()
                     Button1.Enabled = False
-                    If Common.Language = Common._Language.Chinese Then
+                    If Common.Language = Common._Language.简体中文 Then
                         Label1.Text = "版本号有误，请通知厂商！"
-                    ElseIf Common.Language = Common._Language.Traditional Then
+                    ElseIf Common.Language = Common._Language.繁体中文 Then
                         Label1.Text = "版本號有誤，請通知廠商！"
                     Else
                         Label1.Text = "The version is wrong,inform the manufacturer  please!"
@@ -215,9 +220,9 @@ Public Class Frm_UpDate
                     Return ReturnInfo.文件格式错误
                 End Try
                 Try
-                    If Common.Language = Common._Language.Chinese Then
+                    If Common.Language = Common._Language.简体中文 Then
                         LoadTreeview("Chinese")
-                    ElseIf Common.Language = Common._Language.Traditional Then
+                    ElseIf Common.Language = Common._Language.繁体中文 Then
                         LoadTreeview("Traditional")
                     Else
                         LoadTreeview("English")

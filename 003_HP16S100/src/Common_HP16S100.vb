@@ -735,9 +735,9 @@ fault:
 
 #Region "操作面板的信息列表"
     Public Function Info(ByVal inftxt As info_Text) As String
-        If Language = _Language._中文简体 Then
+        If Language = _Language.简体中文 Then
             Return info_Text_C(inftxt)
-        ElseIf Language = _Language._中文繁体 Then
+        ElseIf Language = _Language.繁体中文 Then
             Return info_Text_TW(inftxt)
         Else
             Return info_Text_E(inftxt)
@@ -747,9 +747,9 @@ fault:
 
     Public Sub AddComboItem(ByRef Combo As ComboBox, ByVal Str_C() As String, ByVal Str_TW() As String, ByVal Str_E() As String)
         Combo.Items.Clear()
-        If NorleNix.Common.Language = _Language._中文简体 Then
+        If NorleNix.Common.Language = _Language.简体中文 Then
             Combo.Items.AddRange(Str_C)
-        ElseIf NorleNix.Common.Language = _Language._中文繁体 Then
+        ElseIf NorleNix.Common.Language = _Language.繁体中文 Then
             Combo.Items.AddRange(Str_TW)
         Else
             Combo.Items.AddRange(Str_E)
@@ -892,7 +892,7 @@ fault:
                         ' Scaling: pack voltage in 0.01 V, current as signed 0.01 A, SOC and SOH
                         ' in 0.1 %, capacities in 0.01 Ah, and cell voltages in mV.
                         EventRecord(i - 1).EventVolt = Format(InData(9) / 100, "0.00") & "V"
-                        EventRecord(i - 1).EventCurrent = Format(NorleNix.SharedFun.Cint16(InData(10)) / 100, "0.00") & "A"
+                        EventRecord(i - 1).EventCurrent = Format(NorleNix.Common.Cint16(InData(10)) / 100, "0.00") & "A"
                         EventRecord(i - 1).EventSOC = Format(InData(11) / 10, "0.0") & "%"
                         EventRecord(i - 1).EventSOH = Format(InData(12) / 10, "0.0") & "%"
                         EventRecord(i - 1).EventLeft = Format(InData(13) / 100, "0.00") & "Ah"
@@ -905,8 +905,8 @@ fault:
 
                         ' Temperatures are signed tenths of a degree, and 7FFF and 7FFE hex show
                         ' as "++++" and "####".
-                        EventRecord(i - 1).EventMaxT = NorleNix.SharedFun.GetMonitorValue(InData(20), 1) & "℃"
-                        EventRecord(i - 1).EventMinT = NorleNix.SharedFun.GetMonitorValue(InData(21), 1) & "℃"
+                        EventRecord(i - 1).EventMaxT = NorleNix.Common.GetMonitorValue(InData(20), 1) & "℃"
+                        EventRecord(i - 1).EventMinT = NorleNix.Common.GetMonitorValue(InData(21), 1) & "℃"
                         EventRecord(i - 1).EventMaxTNum = InData(22)
                         EventRecord(i - 1).EventMinTNum = InData(23)
                         '单体电压
@@ -927,12 +927,12 @@ fault:
                         EventRecord(i - 1).EventV15 = InData(38) & "mV"
                         EventRecord(i - 1).EventV16 = InData(39) & "mV"
                         '温度传感器
-                        EventRecord(i - 1).EventTemp1 = NorleNix.SharedFun.GetMonitorValue(InData(40), 1) & "℃"
-                        EventRecord(i - 1).EventTemp2 = NorleNix.SharedFun.GetMonitorValue(InData(41), 1) & "℃"
-                        EventRecord(i - 1).EventTemp3 = NorleNix.SharedFun.GetMonitorValue(InData(42), 1) & "℃"
-                        EventRecord(i - 1).EventTemp4 = NorleNix.SharedFun.GetMonitorValue(InData(43), 1) & "℃"
-                        EventRecord(i - 1).EventMOSTemp = NorleNix.SharedFun.GetMonitorValue(InData(44), 1) & "℃"
-                        EventRecord(i - 1).EventETemp = NorleNix.SharedFun.GetMonitorValue(InData(45), 1) & "℃"
+                        EventRecord(i - 1).EventTemp1 = NorleNix.Common.GetMonitorValue(InData(40), 1) & "℃"
+                        EventRecord(i - 1).EventTemp2 = NorleNix.Common.GetMonitorValue(InData(41), 1) & "℃"
+                        EventRecord(i - 1).EventTemp3 = NorleNix.Common.GetMonitorValue(InData(42), 1) & "℃"
+                        EventRecord(i - 1).EventTemp4 = NorleNix.Common.GetMonitorValue(InData(43), 1) & "℃"
+                        EventRecord(i - 1).EventMOSTemp = NorleNix.Common.GetMonitorValue(InData(44), 1) & "℃"
+                        EventRecord(i - 1).EventETemp = NorleNix.Common.GetMonitorValue(InData(45), 1) & "℃"
                         RaiseEvent ReadEventOne()
                         ReadHistotyNum = i
                         ' A cancel keeps the records read so far and still returns True.
@@ -1142,9 +1142,9 @@ fault:
     End Function
 
     Private Function GetString(ByVal str_C As String, ByVal str_TW As String, ByVal str_E As String) As String
-        If Language = _Language._中文简体 Then
+        If Language = _Language.简体中文 Then
             Return str_C
-        ElseIf Language = _Language._中文繁体 Then
+        ElseIf Language = _Language.繁体中文 Then
             Return str_TW
         Else
             Return str_E

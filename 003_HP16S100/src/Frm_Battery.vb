@@ -89,7 +89,7 @@ Public Class Frm_Battery
     '多语言设置
     Private Sub Linguister()
         ' The Turkish branch sets nothing, so the designer's Chinese text stays.
-        If Common.Language = Common._Language.Chinese Then
+        If Common.Language = Common._Language.简体中文 Then
 
             GroupBox1.Text = "电池模块"
             EditConfig_1.CName = "系统标称容量"
@@ -108,7 +108,7 @@ Public Class Frm_Battery
             Label1.Text = "电芯个数"
             Label2.Text = "限制电流 "
 
-        ElseIf Common.Language = Common._Language.Turkish Then
+        ElseIf Common.Language = Common._Language.繁体中文 Then
         Else
 
             GroupBox1.Text = "Battery"

@@ -88,7 +88,7 @@ Public Class Frm_ChargeOver
     End Sub
 
     Private Sub Linguister()
-        If Common.Language = Common._Language._Language_Chinese_ Then
+        If Common.Language = Common._Language.简体中文 Then
             GroupBox1.Text = "单体过充保护"
             CheckBox1.Text = "单体过充告警使能"
             EditConfig_1.CName = "告警阈值"
@@ -109,7 +109,7 @@ Public Class Frm_ChargeOver
 
             GroupBox5.Text = "保护"
             GroupBox6.Text = "保护"
-        ElseIf Common.Language = Common._Language._Language_Other_ Then
+        ElseIf Common.Language = Common._Language.繁体中文 Then
             Return
         Else
             GroupBox1.Text = "Cell OverVolt Protect"

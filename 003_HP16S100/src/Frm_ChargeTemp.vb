@@ -64,7 +64,7 @@ Public Class Frm_ChargeTemp
     End Sub
 
     Private Sub Linguister()
-        If Common.Language = Common._Language.Chinese Then
+        If Common.Language = Common._Language.简体中文 Then
             Me.GroupBox1.Text = "充电高温保护"
             Me.CheckBox1.Text = "充电高温告警使能"
             Me.EditConfig_1.CName = "告警阈值"
@@ -76,7 +76,7 @@ Public Class Frm_ChargeTemp
             Me.EditConfig_4.CName = "告警阈值"
             Me.EditConfig_5.CName = "保护阈值"
             Me.EditConfig_6.CName = "保护恢复"
-        ElseIf Common.Language <> Common._Language.Other Then
+        ElseIf Common.Language <> Common._Language.繁体中文 Then
             Me.GroupBox1.Text = "CHG OverTemp Protect"
             Me.CheckBox1.Text = "CHG OverTemp Alarm Enable"
             Me.EditConfig_1.CName = "Alarm Value"

@@ -74,7 +74,7 @@ Public Class Frm_CurrentOver
 #End Region
 
     Private Sub Linguister()
-        If NorleNix.Common.Language = _Language.Chinese Then
+        If NorleNix.Common.Language = _Language.简体中文 Then
             GroupBox1.Text = "充电过流保护"
             CheckBox1.Text = "充电过流告警使能"
 
@@ -96,7 +96,7 @@ Public Class Frm_CurrentOver
             GroupBox5.Text = "保护"
             GroupBox6.Text = "保护"
 
-        ElseIf Language = _Language.Other Then
+        ElseIf Language = _Language.繁体中文 Then
 
         Else
             GroupBox1.Text = "CHG OverCurrent Protect"

@@ -73,7 +73,7 @@ Public Class Frm_DisChargeOver
     End Sub
 
     Private Sub Linguister()
-        If (NorleNix.Common.Language = NorleNix.Common._Language.SimpChinese) Then
+        If (NorleNix.Common.Language = NorleNix.Common._Language.简体中文) Then
             '单体过放保护
             Me.GroupBox1.Text = "单体过放保护"
             Me.CheckBox1.Text = "单体过放告警使能"
@@ -94,7 +94,7 @@ Public Class Frm_DisChargeOver
 
             Me.GroupBox5.Text = "保护"
             Me.GroupBox6.Text = "保护"
-        ElseIf (NorleNix.Common.Language = NorleNix.Common._Language.English) Then
+        ElseIf (NorleNix.Common.Language = NorleNix.Common._Language.繁体中文) Then
         Else
             '单体过放保护
             Me.GroupBox1.Text = "Cell UnderVolt Protect"

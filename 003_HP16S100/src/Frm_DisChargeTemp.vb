@@ -55,7 +55,7 @@ Public Class Frm_DisChargeTemp
         BigConfig_Protect.ConfigList(61).IndataValue = IIf(CheckBox2.Checked = True, 1, 0)
     End Sub
     Private Sub Linguister()
-        If Common.Language = Common._Language.Chin Then
+        If Common.Language = Common._Language.简体中文 Then
             GroupBox1.Text = "放电高温保护"
             CheckBox1.Text = "放电高温告警使能"
             EditConfig_1.CName = "告警阈值"
@@ -67,7 +67,7 @@ Public Class Frm_DisChargeTemp
             EditConfig_4.CName = "告警阈值"
             EditConfig_5.CName = "保护阈值"
             EditConfig_6.CName = "保护恢复"
-        ElseIf Common.Language = Common._Language.Other Then
+        ElseIf Common.Language = Common._Language.繁体中文 Then
 
         Else
             GroupBox1.Text = "DSG OverTemp Protect"

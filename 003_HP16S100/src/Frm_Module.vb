@@ -85,9 +85,9 @@ Public Class Frm_Module
       EditConfig_3.CValue = BigConfig_Module.ConfigList(19).IndataValue
       ComboBox8.SelectedIndex = BigConfig_Module.ConfigList(20).IndataValue
       ' The heating stop temperature is held in tenths of a degree (CNTScale 10), so -20.0 to 25.0
-      ' ℃ is -200 to 250. It goes through SharedFun.Cint16 here and SharedFun.Cuint16 in
+      ' ℃ is -200 to 250. It goes through Common.Cint16 here and Common.Cuint16 in
       ' WriteValue, so change both together.
-      EditConfig_5.CValue = SharedFun.Cint16(BigConfig_Module.ConfigList(21).IndataValue)
+      EditConfig_5.CValue = Common.Cint16(BigConfig_Module.ConfigList(21).IndataValue)
 
 
     Catch ex As Exception
@@ -116,11 +116,11 @@ Public Class Frm_Module
     BigConfig_Module.ConfigList(20).IndataValue = ComboBox8.SelectedIndex
     ' CShort throws OverflowException outside -32768..32767. With the editor's -200..250 range
     ' this does not happen.
-    BigConfig_Module.ConfigList(21).IndataValue = SharedFun.Cuint16(CShort(EditConfig_5.CValue))
+    BigConfig_Module.ConfigList(21).IndataValue = Common.Cuint16(CShort(EditConfig_5.CValue))
   End Sub
 
   Private Sub Linguister()
-    If Common.Language = Common._Language.Chinese Then
+    If Common.Language = Common._Language.简体中文 Then
       GroupBox7.Text = "模块设置"
       CheckBox1.Text = "密码设置"
       Label14.Text = "逆变器型号"
@@ -147,7 +147,7 @@ Public Class Frm_Module
       Label9.Text = "加热模式"
       EditConfig_5.CName = "加热模式1关闭温度"
 
-    ElseIf Common.Language = Common._Language.TraditionalChinese Then
+    ElseIf Common.Language = Common._Language.繁体中文 Then
 
     Else
       GroupBox7.Text = "Module Set"
@@ -273,14 +273,14 @@ Public Class Frm_Module
 
   Private Sub PictureBox2_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox2.MouseEnter
     If ComboBox8.SelectedIndex = 0 Then
-      If Common.Language = Common._Language.Chinese Then
+      If Common.Language = Common._Language.简体中文 Then
 
         Set_Tip_Show(Mod_1_Str_CN, Mod_1_Str_CN, Mod_1_Str_EN, 300, 80)
       Else
         Set_Tip_Show(Mod_1_Str_CN, Mod_1_Str_CN, Mod_1_Str_EN, 300, 100)
       End If
     ElseIf ComboBox8.SelectedIndex = 1 Then
-      If Common.Language = Common._Language.Chinese Then
+      If Common.Language = Common._Language.简体中文 Then
         Set_Tip_Show(Mod_2_Str_CN, Mod_2_Str_CN, Mod_2_Str_EN, 300, 100)
       Else
         Set_Tip_Show(Mod_2_Str_CN, Mod_2_Str_CN, Mod_2_Str_EN, 300, 200)
@@ -300,9 +300,9 @@ Public Class Frm_Module
     ' The window height is the requested content height plus the heights of Panel2 and Panel3.
     frm_Tip.Height = ph + frm_Tip.Panel2.Height + frm_Tip.Panel3.Height
 
-    If Common.Language = Common._Language.Chinese Then
+    If Common.Language = Common._Language.简体中文 Then
       frm_Tip.Label1.Text = str_CN
-    ElseIf Common.Language = Common._Language.TraditionalChinese Then
+    ElseIf Common.Language = Common._Language.繁体中文 Then
       frm_Tip.Label1.Text = str_TW
     Else
       frm_Tip.Label1.Text = str_EN

@@ -1,5 +1,4 @@
 Imports NorleNix.Common
-Imports NorleNix.SharedFun
 
 Public Class Frm_Other
 

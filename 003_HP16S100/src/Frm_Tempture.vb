@@ -36,15 +36,15 @@ Public Class Frm_Tempture
             ' Values are read through Cint16 and written back through Cuint16. Keep the two paired
             ' for each entry, so that a value such as -20 ℃ (the editors allow -40 to 120) comes
             ' back unchanged after a save and reload.
-            EditConfig_1.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(38).IndataValue))
-            EditConfig_2.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(39).IndataValue))
-            EditConfig_3.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(40).IndataValue))
-            EditConfig_4.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(42).IndataValue))
-            EditConfig_5.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(43).IndataValue))
-            EditConfig_6.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(44).IndataValue))
-            EditConfig_7.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(46).IndataValue))
-            EditConfig_8.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(47).IndataValue))
-            EditConfig_9.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(48).IndataValue))
+            EditConfig_1.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(38).IndataValue))
+            EditConfig_2.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(39).IndataValue))
+            EditConfig_3.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(40).IndataValue))
+            EditConfig_4.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(42).IndataValue))
+            EditConfig_5.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(43).IndataValue))
+            EditConfig_6.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(44).IndataValue))
+            EditConfig_7.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(46).IndataValue))
+            EditConfig_8.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(47).IndataValue))
+            EditConfig_9.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(48).IndataValue))
 
             ' Only a stored 1 checks the box; any other value leaves it unchecked.
             CheckBox1.Checked = IIf(BigConfig_Protect.ConfigList(37).IndataValue = 1, True, False)
@@ -54,22 +54,22 @@ Public Class Frm_Tempture
             ' From here the editor numbers run backwards against the indices: EditConfig_12 is the
             ' alarm (50), EditConfig_11 is protect (51) and EditConfig_10 is release (52). The
             ' 13-15, 16-18 and 19-21 sets follow the same pattern.
-            EditConfig_12.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(50).IndataValue))
-            EditConfig_11.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(51).IndataValue))
-            EditConfig_10.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(52).IndataValue))
-            EditConfig_15.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(54).IndataValue))
-            EditConfig_14.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(55).IndataValue))
-            EditConfig_13.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(56).IndataValue))
+            EditConfig_12.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(50).IndataValue))
+            EditConfig_11.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(51).IndataValue))
+            EditConfig_10.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(52).IndataValue))
+            EditConfig_15.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(54).IndataValue))
+            EditConfig_14.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(55).IndataValue))
+            EditConfig_13.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(56).IndataValue))
 
             CheckBox4.Checked = IIf(BigConfig_Protect.ConfigList(49).IndataValue = 1, True, False)
             CheckBox5.Checked = IIf(BigConfig_Protect.ConfigList(53).IndataValue = 1, True, False)
 
-            EditConfig_18.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(58).IndataValue))
-            EditConfig_17.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(59).IndataValue))
-            EditConfig_16.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(60).IndataValue))
-            EditConfig_21.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(62).IndataValue))
-            EditConfig_20.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(63).IndataValue))
-            EditConfig_19.CValue = CLng(NorleNix.SharedFun.Cint16(BigConfig_Protect.ConfigList(64).IndataValue))
+            EditConfig_18.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(58).IndataValue))
+            EditConfig_17.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(59).IndataValue))
+            EditConfig_16.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(60).IndataValue))
+            EditConfig_21.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(62).IndataValue))
+            EditConfig_20.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(63).IndataValue))
+            EditConfig_19.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(64).IndataValue))
 
             CheckBox6.Checked = IIf(BigConfig_Protect.ConfigList(57).IndataValue = 1, True, False)
             CheckBox7.Checked = IIf(BigConfig_Protect.ConfigList(61).IndataValue = 1, True, False)
@@ -94,36 +94,36 @@ Public Class Frm_Tempture
     ''' Unlike ReadValue it catches nothing, so an exception reaches the caller.
     ''' </summary>
     Private Sub WriteValue()
-        BigConfig_Protect.ConfigList(38).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_1.CValue)
-        BigConfig_Protect.ConfigList(39).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_2.CValue)
-        BigConfig_Protect.ConfigList(40).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_3.CValue)
-        BigConfig_Protect.ConfigList(42).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_4.CValue)
-        BigConfig_Protect.ConfigList(43).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_5.CValue)
-        BigConfig_Protect.ConfigList(44).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_6.CValue)
-        BigConfig_Protect.ConfigList(46).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_7.CValue)
-        BigConfig_Protect.ConfigList(47).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_8.CValue)
-        BigConfig_Protect.ConfigList(48).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_9.CValue)
+        BigConfig_Protect.ConfigList(38).IndataValue = NorleNix.Common.Cuint16(EditConfig_1.CValue)
+        BigConfig_Protect.ConfigList(39).IndataValue = NorleNix.Common.Cuint16(EditConfig_2.CValue)
+        BigConfig_Protect.ConfigList(40).IndataValue = NorleNix.Common.Cuint16(EditConfig_3.CValue)
+        BigConfig_Protect.ConfigList(42).IndataValue = NorleNix.Common.Cuint16(EditConfig_4.CValue)
+        BigConfig_Protect.ConfigList(43).IndataValue = NorleNix.Common.Cuint16(EditConfig_5.CValue)
+        BigConfig_Protect.ConfigList(44).IndataValue = NorleNix.Common.Cuint16(EditConfig_6.CValue)
+        BigConfig_Protect.ConfigList(46).IndataValue = NorleNix.Common.Cuint16(EditConfig_7.CValue)
+        BigConfig_Protect.ConfigList(47).IndataValue = NorleNix.Common.Cuint16(EditConfig_8.CValue)
+        BigConfig_Protect.ConfigList(48).IndataValue = NorleNix.Common.Cuint16(EditConfig_9.CValue)
 
         BigConfig_Protect.ConfigList(37).IndataValue = IIf(CheckBox1.Checked = True, 1, 0)
         BigConfig_Protect.ConfigList(41).IndataValue = IIf(CheckBox2.Checked = True, 1, 0)
         BigConfig_Protect.ConfigList(45).IndataValue = IIf(CheckBox3.Checked = True, 1, 0)
 
-        BigConfig_Protect.ConfigList(50).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_12.CValue)
-        BigConfig_Protect.ConfigList(51).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_11.CValue)
-        BigConfig_Protect.ConfigList(52).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_10.CValue)
-        BigConfig_Protect.ConfigList(54).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_15.CValue)
-        BigConfig_Protect.ConfigList(55).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_14.CValue)
-        BigConfig_Protect.ConfigList(56).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_13.CValue)
+        BigConfig_Protect.ConfigList(50).IndataValue = NorleNix.Common.Cuint16(EditConfig_12.CValue)
+        BigConfig_Protect.ConfigList(51).IndataValue = NorleNix.Common.Cuint16(EditConfig_11.CValue)
+        BigConfig_Protect.ConfigList(52).IndataValue = NorleNix.Common.Cuint16(EditConfig_10.CValue)
+        BigConfig_Protect.ConfigList(54).IndataValue = NorleNix.Common.Cuint16(EditConfig_15.CValue)
+        BigConfig_Protect.ConfigList(55).IndataValue = NorleNix.Common.Cuint16(EditConfig_14.CValue)
+        BigConfig_Protect.ConfigList(56).IndataValue = NorleNix.Common.Cuint16(EditConfig_13.CValue)
 
         BigConfig_Protect.ConfigList(49).IndataValue = IIf(CheckBox4.Checked = True, 1, 0)
         BigConfig_Protect.ConfigList(53).IndataValue = IIf(CheckBox5.Checked = True, 1, 0)
 
-        BigConfig_Protect.ConfigList(58).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_18.CValue)
-        BigConfig_Protect.ConfigList(59).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_17.CValue)
-        BigConfig_Protect.ConfigList(60).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_16.CValue)
-        BigConfig_Protect.ConfigList(62).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_21.CValue)
-        BigConfig_Protect.ConfigList(63).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_20.CValue)
-        BigConfig_Protect.ConfigList(64).IndataValue = NorleNix.SharedFun.Cuint16(EditConfig_19.CValue)
+        BigConfig_Protect.ConfigList(58).IndataValue = NorleNix.Common.Cuint16(EditConfig_18.CValue)
+        BigConfig_Protect.ConfigList(59).IndataValue = NorleNix.Common.Cuint16(EditConfig_17.CValue)
+        BigConfig_Protect.ConfigList(60).IndataValue = NorleNix.Common.Cuint16(EditConfig_16.CValue)
+        BigConfig_Protect.ConfigList(62).IndataValue = NorleNix.Common.Cuint16(EditConfig_21.CValue)
+        BigConfig_Protect.ConfigList(63).IndataValue = NorleNix.Common.Cuint16(EditConfig_20.CValue)
+        BigConfig_Protect.ConfigList(64).IndataValue = NorleNix.Common.Cuint16(EditConfig_19.CValue)
 
         BigConfig_Protect.ConfigList(57).IndataValue = IIf(CheckBox6.Checked = True, 1, 0)
         BigConfig_Protect.ConfigList(61).IndataValue = IIf(CheckBox7.Checked = True, 1, 0)
@@ -135,7 +135,7 @@ Public Class Frm_Tempture
     ''' runs.
     ''' </summary>
     Private Sub Linguister()
-        If NorleNix.Common.Language = NorleNix.Common._Language.chinese Then
+        If NorleNix.Common.Language = NorleNix.Common._Language.简体中文 Then
             GroupBox1.Text = "MOS高温保护"
             CheckBox1.Text = "MOS高温告警使能"
             EditConfig_1.CName = "告警阈值"
@@ -186,7 +186,7 @@ Public Class Frm_Tempture
             GroupBox20.Text = "保护"
             GroupBox21.Text = "保护"
 
-        ElseIf NorleNix.Common.Language = NorleNix.Common._Language.english Then
+        ElseIf NorleNix.Common.Language = NorleNix.Common._Language.繁体中文 Then
 
         Else
 

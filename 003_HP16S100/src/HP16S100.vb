@@ -18,7 +18,7 @@ Public Class HP16S100
         ' and not by the shown text.
         TV.Nodes.Clear()
         Select Case Language
-            Case _Language.Chinese
+            Case _Language.简体中文
                 TV.Nodes.Add("Config", "模块配置")
                 With TV.Nodes("Config").Nodes
                     .Add("Module", "模块设置")
@@ -44,7 +44,7 @@ Public Class HP16S100
                     .Add("TimeAdjust", "日期/时间及累计数据")
                     .Add("Comm", "通讯设置")
                 End With
-            Case _Language.Traditional
+            Case _Language.繁体中文
                 TV.Nodes.Add("Config", "模塊配置")
                 With TV.Nodes("Config").Nodes
                     .Add("Module", "模塊設置")

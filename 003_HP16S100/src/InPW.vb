@@ -33,12 +33,12 @@ Public Class InPW
 
     Private Sub Linguister()
         ' Any language other than the two Chinese ones falls back to English.
-        If Language = NorleNix.Common._Language.中文简体 Then
+        If Language = NorleNix.Common._Language.简体中文 Then
             PasswordLabel.Text = "输入密码"
             OK.Text = "确定(&O)"
             Cancel.Text = "取消(&C)"
             Me.Text = "输入密码"
-        ElseIf Language = NorleNix.Common._Language.中文繁体 Then
+        ElseIf Language = NorleNix.Common._Language.繁体中文 Then
             PasswordLabel.Text = "輸入密碼"
             OK.Text = "確定(&O)"
             Cancel.Text = "取消(&C)"

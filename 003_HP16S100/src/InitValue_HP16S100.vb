@@ -108,9 +108,9 @@ Module InitValue_HP16S100
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.MOS高温保护恢复) = 85 '40
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.环境低温告警使能) = 1 '41
         ' A UInt16 element cannot take -10 directly, and a plain assignment would overflow.
-        ' Negative temperatures therefore pass through SharedFun.Cuint16.
-        InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.环境低温告警) = SharedFun.Cuint16(-10) '42
-        InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.环境低温保护) = SharedFun.Cuint16(-20) '43
+        ' Negative temperatures therefore pass through Common.Cuint16.
+        InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.环境低温告警) = Common.Cuint16(-10) '42
+        InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.环境低温保护) = Common.Cuint16(-20) '43
         ' Low-temperature groups run opposite to the high ones: protect (-20) is below the alarm
         ' (-10), and recovery (0) is above protect.
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.环境低温保护恢复) = 0 '44
@@ -126,18 +126,18 @@ Module InitValue_HP16S100
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.充电高温保护恢复) = 55 '52
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.充电低温告警使能) = 1 '53
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.充电低温告警) = 0 '54
-        InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.充电低温保护) = SharedFun.Cuint16(-10) '55
+        InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.充电低温保护) = Common.Cuint16(-10) '55
         ' Charge low-temperature recovery is -1, just under the alarm at 0 and above the protect
         ' level at -10.
-        InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.充电低温保护恢复) = SharedFun.Cuint16(-1) '56
+        InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.充电低温保护恢复) = Common.Cuint16(-1) '56
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.放电高温告警使能) = 1 '57
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.放电高温告警) = 50 '58
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.放电高温保护) = 65 '59
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.放电高温保护恢复) = 60 '60
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.放电低温告警使能) = 1 '61
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.放电低温告警) = 0 '62
-        InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.放电低温保护) = SharedFun.Cuint16(-20) '63
-        InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.放电低温保护恢复) = SharedFun.Cuint16(-10) '64
+        InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.放电低温保护) = Common.Cuint16(-20) '63
+        InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.放电低温保护恢复) = Common.Cuint16(-10) '64
         InitValue_Config_Protect(Mod_Enum_HP16S100.Config_Protect.低电量告警) = 5 '65
 
         ' Each BigConfig gets the default array, the group's base address and its entry count. The

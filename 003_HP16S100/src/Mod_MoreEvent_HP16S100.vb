@@ -72,12 +72,12 @@ Module Mod_MoreEvent_HP16S100
 
     Public Function ReadMoreEventlog_Big() As Boolean
         Try
-            ProgressBar.Value = 20
+            Common.ProgressBar.Value = 20
             If ReadWriteData(ModAddr, 3, MoreEventAddr, 1, 0) = False Then
                 ReadMoreEventlog_Big = False
                 Exit Function
             End If
-            ProgressBar.Value = 40
+            Common.ProgressBar.Value = 40
             Dim EventMaxNum As Int16
             ' The first word at MoreEventAddr is the number of stored events.
             EventMaxNum = InData(0)
@@ -93,7 +93,7 @@ Module Mod_MoreEvent_HP16S100
                     ReadMoreEventlog_Big = False
                     Exit Function
                 End If
-                ProgressBar.Value = 40 + 10 * (actgrp + 1)
+                Common.ProgressBar.Value = 40 + 10 * (actgrp + 1)
                 With MoreEventRecord_Big(actgrp)
                     ' Each word packs two fields, low byte first: InData(1) holds year then month,
                     ' InData(2) day then hour. For example, InData(1) = &H0C18 gives year 24 and
@@ -105,7 +105,7 @@ Module Mod_MoreEvent_HP16S100
 
                 Dim tempstr As String
                 tempstr = ""
-                If Common.Language = _Language.Chinese Then
+                If Common.Language = _Language.简体中文 Then
                     For i As Integer = 0 To 13
                         If BitDataN(InData(4), i) = True Then tempstr = tempstr & Warn_C(i) & " "
                     Next
@@ -122,7 +122,7 @@ Module Mod_MoreEvent_HP16S100
                         If BitDataN(InData(8), i) = True Then tempstr = tempstr & Fault_C(i) & " "
                     Next
                     MoreEventRecord_Big(actgrp).EventFault = IIf(tempstr.Length > 0, tempstr, "无")
-                ElseIf Common.Language = _Language.Russian Then
+                ElseIf Common.Language = _Language.繁体中文 Then
                 Else
                     For i As Integer = 0 To 13
                         If BitDataN(InData(4), i) = True Then tempstr = tempstr & Warn_E(i) + " "
@@ -144,7 +144,7 @@ Module Mod_MoreEvent_HP16S100
                 MoreEventRecord_Big(actgrp).MoreEvent_SmallAddr = actgrp + 1 '2014-09-04
 
             Next
-            ProgressBar.Value = 95
+            Common.ProgressBar.Value = 95
             ReadMoreEventlog_Big = True
             Exit Function
         Catch ex As Exception
@@ -204,9 +204,9 @@ Module Mod_MoreEvent_HP16S100
                     .EventMOSTemp = GetMonitorValue(InData(27), 1)
                     .EventETemp = GetMonitorValue(InData(28), 1)
                 End With
-                ProgressBar.Value += 1
+                Common.ProgressBar.Value += 1
             Next
-            ProgressBar.Value = 100
+            Common.ProgressBar.Value = 100
             ReadMoreEventlog_Small = True
             Exit Function
         Catch ex As Exception

@@ -163,9 +163,9 @@ Module Mod_RealTimeEvent_HPS16100
                         ' counter before building the row, so the first row is 1.
                         num_realTimeLog = 0
                         Dim Head() As String
-                        If NorleNix.Common.Language = NorleNix.Common._Language.Chinese Then
+                        If NorleNix.Common.Language = NorleNix.Common._Language.简体中文 Then
                             Head = RealTimeEvent_Item_C
-                        ElseIf NorleNix.Common.Language = NorleNix.Common._Language.Chinese_TW Then
+                        ElseIf NorleNix.Common.Language = NorleNix.Common._Language.繁体中文 Then
                             Head = RealTimeEvent_Item_TW
                         Else
                             Head = RealTimeEvent_Item_E
@@ -276,8 +276,8 @@ Module Mod_RealTimeEvent_HPS16100
         ' The raw value is in hundredths, for example 5234 gives "52.34V". Current and capacities
         ' are scaled the same way.
         rev.EventVolt = Format((RealTimeData(1) / 100), "0.00") + "V"
-        ' Only the current passes through NorleNix.SharedFun.Cint16 before scaling.
-        rev.EventCurrent = Format((NorleNix.SharedFun.Cint16(RealTimeData(0)) / 100), "0.00") + "A"
+        ' Only the current passes through NorleNix.Common.Cint16 before scaling.
+        rev.EventCurrent = Format((NorleNix.Common.Cint16(RealTimeData(0)) / 100), "0.00") + "A"
         ' SOC and SOH are in tenths, for example 955 gives "95.5%".
         rev.EventSOC = Format((RealTimeData(5) / 10), "0.0") + "%"
         rev.EventSOH = Format((RealTimeData(6) / 10), "0.0") + "%"
@@ -290,8 +290,8 @@ Module Mod_RealTimeEvent_HPS16100
         rev.EventMinV = CStr(RealTimeData(25)) + "mV"
         rev.EventMaxNum = CStr(RealTimeData(28))
         rev.EventMinNum = CStr(RealTimeData(29))
-        rev.EventMaxT = NorleNix.SharedFun.GetMonitorValue(RealTimeData(30), 1) + "℃"
-        rev.EventMinT = NorleNix.SharedFun.GetMonitorValue(RealTimeData(31), 1) + "℃"
+        rev.EventMaxT = NorleNix.Common.GetMonitorValue(RealTimeData(30), 1) + "℃"
+        rev.EventMinT = NorleNix.Common.GetMonitorValue(RealTimeData(31), 1) + "℃"
         rev.EventMaxTNum = CStr(RealTimeData(34))
         rev.EventMinTNum = CStr(RealTimeData(35))
 
@@ -312,12 +312,12 @@ Module Mod_RealTimeEvent_HPS16100
         rev.EventV15 = CStr(RealTimeData(50)) + "mV"
         rev.EventV16 = CStr(RealTimeData(51)) + "mV"
 
-        rev.EventTemp1 = NorleNix.SharedFun.GetMonitorValue(RealTimeData(52), 1) + "℃"
-        rev.EventTemp2 = NorleNix.SharedFun.GetMonitorValue(RealTimeData(53), 1) + "℃"
-        rev.EventTemp3 = NorleNix.SharedFun.GetMonitorValue(RealTimeData(54), 1) + "℃"
-        rev.EventTemp4 = NorleNix.SharedFun.GetMonitorValue(RealTimeData(55), 1) + "℃"
-        rev.EventMOSTemp = NorleNix.SharedFun.GetMonitorValue(RealTimeData(56), 1) + "℃"
-        rev.EventETemp = NorleNix.SharedFun.GetMonitorValue(RealTimeData(57), 1) + "℃"
+        rev.EventTemp1 = NorleNix.Common.GetMonitorValue(RealTimeData(52), 1) + "℃"
+        rev.EventTemp2 = NorleNix.Common.GetMonitorValue(RealTimeData(53), 1) + "℃"
+        rev.EventTemp3 = NorleNix.Common.GetMonitorValue(RealTimeData(54), 1) + "℃"
+        rev.EventTemp4 = NorleNix.Common.GetMonitorValue(RealTimeData(55), 1) + "℃"
+        rev.EventMOSTemp = NorleNix.Common.GetMonitorValue(RealTimeData(56), 1) + "℃"
+        rev.EventETemp = NorleNix.Common.GetMonitorValue(RealTimeData(57), 1) + "℃"
 
         realTimeList.Add(rev)
         If isWriteFile Then

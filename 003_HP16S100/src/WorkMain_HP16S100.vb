@@ -1,6 +1,5 @@
 Imports System.IO.Ports
 Imports NorleNix.Common
-Imports NorleNix.SharedFun
 Imports HP16S100.Define_HP16S100
 Imports HP16S100.ParaSet_HP16S100
 
@@ -62,7 +61,7 @@ Module WorkMain_HP16S100
                 ComCmd.ClrEventLog = False
                 ComCmd.WriteLangString = False
 
-                AlarmType = _AlarmType.正常
+                AlarmType = _AlarmType.无报警
 
                 ProgressBar.Visible = False
                 ProgressBar.Value = 0
@@ -159,11 +158,11 @@ Module WorkMain_HP16S100
                     If BitByteN(BitData(0), 3) Then
                         AlarmType = _AlarmType.停机报警
                     ElseIf BitByteN(BitData(0), 2) Then
-                        AlarmType = _AlarmType.自动报警
+                        AlarmType = _AlarmType.保护
                     ElseIf BitByteN(BitData(0), 1) Then
                         AlarmType = _AlarmType.警告报警
                     Else
-                        AlarmType = _AlarmType.正常
+                        AlarmType = _AlarmType.无报警
                     End If
                     If ComCmd.ReadJZData Then
                         If Not ReadWriteData(ModAddr, 3, CompanyJZAddr, 22, 0) Then
@@ -653,7 +652,7 @@ Module WorkMain_HP16S100
                 ' On a retry where boot mode was already confirmed, the entry sequence is skipped.
                 If Not IsBoot Then
                     '进入BOOT
-                    If Not EnterInBOOT(ModAddr, 9, &H20000000UI, 0, 0, 0, Nothing) Then
+                    If Not ReadWritePic(ModAddr, 9, &H20000000UI, 0, 0, 0, Nothing) Then
                         workNum = 0
                         ComCmd.ReadyUpDate = False
 
@@ -662,7 +661,7 @@ Module WorkMain_HP16S100
                         Exit Select
                     Else
                         ' The result of this second call is not checked.
-                        EnterInBOOT(ModAddr, 9, &H20000000UI, 1, 0, 0, Nothing)
+                        ReadWritePic(ModAddr, 9, &H20000000UI, 1, 0, 0, Nothing)
                         ' The user's serial settings are saved here and restored once the update
                         ' finishes.
                         ComBaudRate = COM.BaudRate
@@ -702,12 +701,12 @@ Module WorkMain_HP16S100
                     Exit Sub
                 Else
                     Raise_Ev_SetBarValue(95)
-                    If Not EnterInBOOT(ModAddr, 9, &H20000000UI, 0, 0, 0, Nothing) Then
+                    If Not ReadWritePic(ModAddr, 9, &H20000000UI, 0, 0, 0, Nothing) Then
                         workNum = 0
                         ComCmd.ReadyUpDate = False
                         Exit Sub
                     Else
-                        EnterInBOOT(ModAddr, 9, &H20000000UI, 1, 0, 0, Nothing)
+                        ReadWritePic(ModAddr, 9, &H20000000UI, 1, 0, 0, Nothing)
                         ' The saved settings are restored before the check read, so that read uses
                         ' the user's original link parameters.
                         COM.BaudRate = ComBaudRate

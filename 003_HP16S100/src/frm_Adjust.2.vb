@@ -52,7 +52,7 @@ Partial Public Class frm_Adjust
         i = Language
         ' Select Case stops at the first match, so CHN must stay ahead of the broader Is <> test.
         Select Case i
-            Case _Language.CHN
+            Case _Language.简体中文
                 Me.GroupBox1.Text = "数据校准"
                 Me.GroupBox2.Text = "电压"
                 Me.Button1.Text = "设置"
@@ -106,7 +106,7 @@ Partial Public Class frm_Adjust
 
             ' Every language other than CHN and Other gets the English captions. For Other, no
             ' case matches and the captions keep their current text.
-            Case Is <> _Language.Other
+            Case Is <> _Language.繁体中文
                 Me.GroupBox1.Text = "Adjust"
                 Me.GroupBox2.Text = "Volt"
                 Me.Button1.Text = "Set"

@@ -51,7 +51,7 @@ Public Class Frm_DataAnalysis
     Private Sub Linguister()
         ' Columns are addressed by display index in the designer order (Column1, 2, 5, 7, 3, 4,
         ' 6), not by name.
-        If Language = _Language.中文 Then
+        If Language = _Language.简体中文 Then
             GroupBox18.Text = "黑匣子记录"
             With DataGridView1
                 .Columns(0).HeaderText = "序号"
@@ -66,7 +66,7 @@ Public Class Frm_DataAnalysis
             Button1.Text = "读记录"
             Button3.Text = "清除记录"
             Button2.Text = "导出到文本"
-        ElseIf Language = _Language.繁体 Then
+        ElseIf Language = _Language.繁体中文 Then
             GroupBox18.Text = "黑匣子記錄"
             With DataGridView1
                 .Columns(0).HeaderText = "序號"
@@ -111,9 +111,9 @@ Public Class Frm_DataAnalysis
                 Exit Sub
             End If
             Dim SaveFileDialog As New SaveFileDialog
-            If Language = _Language.中文 Then
+            If Language = _Language.简体中文 Then
                 SaveFileDialog.Filter = "文本文件(.csv)|*.csv"
-            ElseIf Language = _Language.繁体 Then
+            ElseIf Language = _Language.繁体中文 Then
                 SaveFileDialog.Filter = "文本文件(.csv)|*.csv"
             Else
                 SaveFileDialog.Filter = "File(.csv)|*.csv"

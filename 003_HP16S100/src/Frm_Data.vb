@@ -1,0 +1,3 @@
+Public Class Frm_Data
+    Inherits Form
+End Class
