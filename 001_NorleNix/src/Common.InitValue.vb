@@ -1,5 +1,3 @@
-Imports System.Xml
-
 Partial Public Class Common
     ''' <summary>
     ''' 更新服务器(host:port); 为空时使用程序中的地址
@@ -17,13 +15,13 @@ Partial Public Class Common
     Public Shared Sub ReadInitValue()
         StartUpdate = True
         If Not System.IO.File.Exists(InitFileName) Then Exit Sub
-        Dim xmlD As New XmlDocument
+        Dim xmlD As New System.Xml.XmlDocument
         Try
             xmlD.Load(InitFileName)
         Catch ex As Exception
             Exit Sub
         End Try
-        Dim root As XmlNode = xmlD.DocumentElement
+        Dim root As System.Xml.XmlNode = xmlD.DocumentElement
         If root("Language") IsNot Nothing Then Language = CInt(root("Language").InnerText)
         If root("StartUpdate") IsNot Nothing Then StartUpdate = CBool(root("StartUpdate").InnerText)
         If root("PortName") IsNot Nothing Then PortName = root("PortName").InnerText
@@ -38,8 +36,8 @@ Partial Public Class Common
 
     '保存设置
     Public Shared Sub SaveInitValue()
-        Dim xmlD As New XmlDocument
-        Dim root As XmlElement = xmlD.AppendChild(xmlD.CreateElement("Init"))
+        Dim xmlD As New System.Xml.XmlDocument
+        Dim root As System.Xml.XmlElement = xmlD.AppendChild(xmlD.CreateElement("Init"))
         root.AppendChild(xmlD.CreateElement("Language")).InnerText = CInt(Language)
         root.AppendChild(xmlD.CreateElement("StartUpdate")).InnerText = IIf(StartUpdate, "1", "0")
         root.AppendChild(xmlD.CreateElement("PortName")).InnerText = PortName
