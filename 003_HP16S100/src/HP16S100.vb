@@ -31,6 +31,8 @@ Public Class HP16S100
                     .Add("CurrentOver", "过流保护")
                     .Add("Tempture", "温度保护")
                     .Add("Other", "低电量和短路保护")
+                    .Add("ChargeTemp", "充电温度保护")
+                    .Add("DisChargeTemp", "放电温度保护")
                 End With
                 TV.Nodes.Add("Monitor", "模块监控")
                 With TV.Nodes("Monitor").Nodes
@@ -43,6 +45,7 @@ Public Class HP16S100
                 With TV.Nodes("Adjust").Nodes
                     .Add("TimeAdjust", "日期/时间及累计数据")
                     .Add("Comm", "通讯设置")
+                    .Add("DataAdjust", "数据校准")
                 End With
             Case _Language.繁体中文
                 TV.Nodes.Add("Config", "模塊配置")
@@ -62,7 +65,7 @@ Public Class HP16S100
                 With TV.Nodes("Adjust").Nodes
                     .Add("TimeAdjust", "通信設置")
                     .Add("Comm", "通讯设置")
-
+                    .Add("DataAdjust", "數據校準")
                 End With
             Case Else
                 TV.Nodes.Add("Config", "Module")
@@ -77,6 +80,8 @@ Public Class HP16S100
                     .Add("CurrentOver", "OverCurrent")
                     .Add("Tempture", "Temp.")
                     .Add("Other", "Low Power & SCP Protect")
+                    .Add("ChargeTemp", "Charge Temp.")
+                    .Add("DisChargeTemp", "DisCharge Temp.")
                 End With
                 TV.Nodes.Add("Monitor", "Module Monitor")
                 With TV.Nodes("Monitor").Nodes
@@ -89,6 +94,7 @@ Public Class HP16S100
                 With TV.Nodes("Adjust").Nodes
                     .Add("TimeAdjust", "Data & Time")
                     .Add("Comm", "Communication")
+                    .Add("DataAdjust", "Data Calibrate")
                 End With
         End Select
         ' The first root node is Config in every language.

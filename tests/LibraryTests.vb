@@ -1,0 +1,77 @@
+Public Class LibraryTests
+    <Fact>
+    Public Sub Calc_CRC_GivesModbusCrc()
+        Common.CRCH = &HFF
+        Common.CRCL = &HFF
+        For Each b As Byte In New Byte() {1, 3, 0, 0, 0, &HA}
+            Common.Calc_CRC(b)
+        Next
+        Assert.Equal(&HC5, CInt(Common.CRCL))
+        Assert.Equal(&HCD, CInt(Common.CRCH))
+    End Sub
+    <Fact>
+    Public Sub ValueConversions()
+        Assert.Equal(-1S, Common.Cint16(&HFFFF))
+        Assert.Equal(Short.MinValue, Common.Cint16(&H8000))
+        Assert.Equal(65535US, Common.Cuint16(-1))
+        Assert.Equal(-1, Common.Cint32(&HFFFFFFFFUI))
+        Assert.Equal("65538", Common.CU16toInt32(1, 2))
+        Assert.Equal("++++", Common.CU16toInt32(&H7FFF, &HFFFF))
+        Assert.Equal("####", Common.CU16toInt32(&H7FFF, &HFFFE))
+        Assert.Equal("-10.0", Common.GetMonitorValue(&HFF9C, 1))
+        Assert.Equal("12.34", Common.GetMonitorValue(1234, 2))
+        Assert.Equal("-100", Common.GetMonitorValue(&HFF9C))
+        Assert.Equal("++++", Common.GetMonitorValue(&H7FFF, 1))
+        Assert.Equal("####", Common.GetMonitorValue(&H7FFE))
+        Assert.Equal("25°C , 77°F", Common.GetTempValue(25))
+        Assert.Equal("250kPa , 2.50 bar , 36.25 psi", Common.GetPressValue(250))
+        Assert.True(Common.BitByteN(&H4, 2))
+        Assert.False(Common.BitByteN(&H4, 1))
+        Assert.True(Common.BitByteN(1, 16))
+    End Sub
+
+    <Fact>
+    Public Sub EditConfigShowsScaledValueAndTakesUserChange()
+        Dim row As New EditConfig_ With {.CNTScale = 10, .CNumMin = 1, .CNumMax = 600, .CNumPoint = 1, .CTrackMin = 10, .CTrackMax = 6000, .CUnit = "Ah"}
+        Dim raised As Integer = 0
+        AddHandler row.CValueChange, Sub(s, e) raised += 1
+        row.CValue = 1234
+        Dim num As NumericUpDown = row.Controls.OfType(Of NumericUpDown)().Single()
+        Assert.Equal(123.4D, num.Value)
+        Assert.Equal("123.4Ah", row.CView)
+        row.CValue = 1234
+        Assert.Equal(2, raised)
+        num.Value = 55.5D
+        Assert.Equal(555L, row.CValue)
+        Assert.Equal("55.5Ah", row.CView)
+        Assert.Equal(3, raised)
+    End Sub
+
+    <Fact>
+    Public Sub UsbReportsCrossTheDevice()
+        Using pty As New PtyPair, device As New System.IO.FileStream(pty.EndB, System.IO.FileMode.Open, System.IO.FileAccess.ReadWrite, System.IO.FileShare.ReadWrite, 1)
+            USB_HID_HEM.DevicePath = pty.EndA
+            Assert.True(USB_HID_HEM.Open())
+            Dim frame() As Byte = {1, 3, 0, 0, 0, &HA, &HC5, &HCD}
+            Assert.Equal(193, USB_HID_HEM.WriteReport(frame))
+            Dim report(192) As Byte
+            Dim got As Integer = 0
+            While got < 193
+                got += device.Read(report, got, 193 - got)
+            End While
+            Assert.Equal(0, CInt(report(0)))
+            Assert.Equal(frame, report.Skip(1).Take(8).ToArray())
+            Assert.True(report.Skip(9).All(Function(b) b = 0))
+            Dim reply(6) As Byte
+            Assert.False(USB_HID_HEM.ReadReport(reply))
+            report(2) = 6
+            device.Write(report, 0, 193)
+            device.Flush()
+            Dim sw = Stopwatch.StartNew()
+            While Not USB_HID_HEM.ReadReport(reply) And sw.ElapsedMilliseconds < 2000
+            End While
+            Assert.Equal(New Byte() {1, 6, 0, 0, 0, &HA, &HC5}, reply)
+            USB_HID_HEM.Close()
+        End Using
+    End Sub
+End Class
