@@ -2,7 +2,7 @@
 # Builds everything and runs all tests under Mono (inside xvfb-run when there is no screen).
 set -e
 cd "$(dirname "$0")"
-gcc -shared -fPIC -o stubs/serial/ptyshim.so stubs/serial/ptyshim.c -ldl 2>/dev/null || true
+gcc -shared -fPIC -o stubs/serial/ptyshim.so stubs/serial/ptyshim.c -ldl
 dotnet build HP16S100.sln -nologo -v q
 export MONO_IOMAP=all
 [ -f stubs/serial/ptyshim.so ] && export LD_PRELOAD=$PWD/stubs/serial/ptyshim.so
