@@ -75,3 +75,33 @@ Public Class LibraryTests
         End Using
     End Sub
 End Class
+
+Public Class SettingsTests
+    <Fact>
+    Public Sub SettingsComeBackAndMissingFileKeepsDefaults()
+        Dim saved As String = Common.InitFileName() & ".keep"
+        If System.IO.File.Exists(Common.InitFileName()) Then System.IO.File.Copy(Common.InitFileName(), saved, True)
+        Try
+            Common.PortName = "/dev/ttyX9" : Common._BaudRate = 19200 : Common.ModAddr = 7
+            Common.Language = Common._Language.繁体中文 : Common.StartUpdate = False
+            Common.SaveInitValue()
+            Common.PortName = "" : Common._BaudRate = 9600 : Common.ModAddr = 1
+            Common.Language = Common._Language.简体中文 : Common.StartUpdate = True
+            Common.ReadInitValue()
+            Assert.Equal("/dev/ttyX9", Common.PortName)
+            Assert.Equal(19200, Common._BaudRate)
+            Assert.Equal(7, CInt(Common.ModAddr))
+            Assert.Equal(Common._Language.繁体中文, Common.Language)
+            Assert.False(Common.StartUpdate)
+            System.IO.File.Delete(Common.InitFileName())
+            Common.ReadInitValue()
+            Assert.True(Common.StartUpdate)
+            Assert.Equal("/dev/ttyX9", Common.PortName)
+        Finally
+            System.IO.File.Delete(Common.InitFileName())
+            If System.IO.File.Exists(saved) Then System.IO.File.Move(saved, Common.InitFileName())
+            Common.ModAddr = 1
+            Common.Language = Common._Language.简体中文
+        End Try
+    End Sub
+End Class

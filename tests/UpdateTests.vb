@@ -56,7 +56,7 @@ Public Class UpdateTests
     <Fact>
     Public Sub MissingReleaseFileSaysNotUploaded()
         Dim f = OpenCheck("127.0.0.1:" & Srv.Port & "/none")
-        Assert.Equal(Info(Mod_Define.info_Text.该型号控制器的测试软件尚未上传), f.Label1.Text)
+        Assert.Equal(Mod_Define.Info(Mod_Define.info_Text.该型号控制器的测试软件尚未上传), f.Label1.Text)
         Assert.False(f.Button1.Enabled)
         f.Close()
     End Sub

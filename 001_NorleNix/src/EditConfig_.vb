@@ -30,22 +30,23 @@ Public Class EditConfig_
     Public Sub New()
         LblName.AutoSize = False
         LblName.TextAlign = ContentAlignment.MiddleLeft
-        LblName.SetBounds(0, 3, 200, 22)
+        LblName.SetBounds(0, 3, 170, 22)
         Track.AutoSize = False
         Track.TickStyle = TickStyle.None
-        Track.SetBounds(200, 2, 200, 24)
+        Track.SetBounds(170, 2, 160, 24)
         LblView.AutoSize = False
         LblView.TextAlign = ContentAlignment.MiddleLeft
-        LblRange.AutoSize = True
+        LblRange.AutoSize = False
+        LblRange.TextAlign = ContentAlignment.MiddleLeft
         Controls.AddRange(New Control() {LblName, Track, Num, LblView, LblRange})
         Size = New Size(737, 29)
         DoLayout()
     End Sub
 
     Private Sub DoLayout()
-        Num.SetBounds(360 + _CNumRightMove, 4, 80, 21)
-        LblView.SetBounds(Num.Right + 5, 3, 140, 22)
-        LblRange.Location = New Point(LblView.Right + 5 + _CRangeRightMove, 7)
+        Num.SetBounds(335 + _CNumRightMove, 4, 70, 21)
+        LblView.SetBounds(Num.Right + 5, 3, 110, 22)
+        LblRange.SetBounds(LblView.Right + 5 + _CRangeRightMove, 3, 150, 22)
     End Sub
 
     Public Property CName As String

@@ -248,6 +248,7 @@ Public Class Frm_UpDate
         Catch ee As Exception
             Return ReturnInfo.网络连接失败
         Finally
+            If response IsNot Nothing Then response.Close()
             client.Dispose()
         End Try
 

@@ -1356,6 +1356,16 @@ fault:
             Return Data
         End If
     End Function
+    ''' <summary>
+    ''' Long form of Cuint16: -1 gives 65535, 0..65535 stay as they are.
+    ''' </summary>
+    Public Function CUuint16(ByVal Data As Long) As UInt16
+        If Data < 0 Then
+            Return 65536 + Data
+        Else
+            Return Data
+        End If
+    End Function
     Public Sub SetCombobox_DroplistWidth(ByVal Com As ComboBox)
         'This function sets ComboBox's .DropDownWidth so that the box will be
         '   wide enough to display the longest string in ComboBox's .Items collection.

@@ -66,12 +66,14 @@ Public Class Form1
         Controller.TreeViewEvents(e)
     End Sub
 
+    '最大化的子窗口不需自动大小; Mono 中两者同时设置会反复重新布局
+    Private Sub Form1_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MdiChildActivate
+        If ActiveMdiChild IsNot Nothing Then ActiveMdiChild.AutoSize = False
+    End Sub
+
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If ComCmd.isOpen And Not ComData_Err Then
-            StatusLabel1.Text = Mod_Define.Info(Mod_Define.info_Text.已连接)
-        Else
-            StatusLabel1.Text = Mod_Define.Info(Mod_Define.info_Text.未连接)
-        End If
+        Dim linkText As String = Mod_Define.Info(IIf(ComCmd.isOpen And Not ComData_Err, Mod_Define.info_Text.已连接, Mod_Define.info_Text.未连接))
+        If StatusLabel1.Text <> linkText Then StatusLabel1.Text = linkText
         '交换中调用 DoEvents, 不可重入
         If Not ComCmd.isOpen Or CycleRunning Then Exit Sub
         CycleRunning = True

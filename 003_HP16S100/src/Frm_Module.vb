@@ -332,7 +332,7 @@ Public Class Frm_Module
 
   End Sub
   Public Sub Set_Tip_Hide()
-
+    frm_Tip.Hide()
   End Sub
 
   Private Sub ComboBox8_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBox8.SelectedIndexChanged

@@ -56,6 +56,16 @@ Module Mod_Enum_HP16S100
         总数                                                                '22’21
     End Enum
 
+    '数据校准页写入的校准项(CompanyJZAddr 起的偏移)
+    Public Enum Mod_JZDATAINDEX
+        IL_AD = 0 '总压校准系数
+        IL_AD_Speed = 1
+        IL2_AD = 2
+        IL2_AD_Speed = 3
+        IL3_AD = 4
+        RemainCap = 7
+    End Enum
+
     ''' <summary>
     ''' Member order fixes each entry's index into InitValue_Config_Battery. 总数 must stay last so
     ''' that it equals the array length of 14.

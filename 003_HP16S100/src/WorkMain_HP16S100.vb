@@ -199,6 +199,8 @@ Module WorkMain_HP16S100
                         workNum = 9
                     ElseIf ComCmd.ClrMoreEventLog Then
                         workNum = 10
+                    ElseIf ComCmd.WirteAddress <> 0 Then
+                        workNum = 12
                     Else
                         workNum = 1
                     End If
@@ -647,7 +649,8 @@ Module WorkMain_HP16S100
                     ComCmd.ClrMoreEventLog = False
                 End If
             Case 12
-                ' workNum stays at 12, so the next call reaches Case Else and returns to polling.
+                ' workNum stays at 12, so the next call reaches Case 13 and then Case Else, which
+                ' returns to polling.
                 If Not ComCmd.ReadyUpDate Then Exit Sub
                 ' On a retry where boot mode was already confirmed, the entry sequence is skipped.
                 If Not IsBoot Then
@@ -737,7 +740,22 @@ Module WorkMain_HP16S100
                     End If
                 End If
 
-            ' Any state above 12 returns to polling on the next call.
+            Case 13
+                If ComCmd.WirteAddress = 0 Then
+                    Exit Select
+                Else
+                    If Not ReadWriteData(ModAddr, 6, Addr_Config_Module + Config_Module.模块地址, ComCmd.WirteAddress, 0) Then
+                        workNum = 0
+                        ComCmd.WirteAddress = 0
+                        MsgBox(Info(info_Text.写入数据失败), vbInformation,
+                               Info(info_Text.提示))
+                    Else
+                        ModAddr = ComCmd.WirteAddress
+                        ComCmd.WirteAddress = 0
+                    End If
+                End If
+
+            ' Any state above 13 returns to polling on the next call.
             Case Else
                 workNum = 1
         End Select
@@ -756,6 +774,47 @@ Module WorkMain_HP16S100
     ''' Raised when the post-update check no longer reads 21845.
     ''' </summary>
     Public Event UpdateSuccess()
+
+    ''' <summary>
+    ''' The update steps report the progress bar value through this event.
+    ''' </summary>
+    Public Event Ev_SetBarValue(ByVal value As Integer)
+
+    Public Sub Raise_Ev_SetBarValue(ByVal value As Integer)
+        RaiseEvent Ev_SetBarValue(value)
+    End Sub
+
+    '升级文件(主窗口的固件升级菜单选择)及其写入的flash起始地址
+    Public UpDateFileName As String = ""
+    Public Const UpDateFlashAddr As UInt32 = &H8000000UI
+
+    ''' <summary>
+    ''' Writes the file UpDateFileName with ReadWritePic function 10 from UpDateFlashAddr on, in
+    ''' blocks of 48000 bytes (ReadWritePic counts its offset in 16 bits), moving the bar from 10
+    ''' to 95. A missing or empty file or a failed frame shows 升级失败 and returns False.
+    ''' </summary>
+    Public Function StartUpdate() As Boolean
+        Dim Data() As Byte = {}
+        Dim HexStr As String
+        Dim Pos, Leng As Integer
+        If System.IO.File.Exists(UpDateFileName) Then
+            Data = System.IO.File.ReadAllBytes(UpDateFileName)
+        End If
+        If Data.Length = 0 Then
+            MsgBox(Info(info_Text.升级失败), vbInformation, Info(info_Text.提示))
+            Return False
+        End If
+        HexStr = BitConverter.ToString(Data).Replace("-", "")
+        For Pos = 0 To Data.Length - 1 Step 48000
+            Leng = Math.Min(48000, Data.Length - Pos)
+            If Not ReadWritePic(ModAddr, 10, UpDateFlashAddr + Pos, Leng, HexStr.Substring(Pos * 2, Leng * 2),
+                                10 + 85 * Pos \ Data.Length, 10 + 85 * (Pos + Leng) \ Data.Length) Then
+                MsgBox(Info(info_Text.升级失败), vbInformation, Info(info_Text.提示))
+                Return False
+            End If
+        Next
+        Return True
+    End Function
 
     ''' <summary>
     ''' The failure paths call this so the next password-protected operation starts from the initial

@@ -53,7 +53,7 @@ Partial Public Class frm_Adjust
 #End Region
 
 
-    Private Sub frmAdjust_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmAdjust_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadXSValue()
 
         Linguister()
@@ -321,6 +321,89 @@ Partial Public Class frm_Adjust
         Else
             MsgBox(Info(info_Text.误差太大_不能写入), MsgBoxStyle.Information, Info(info_Text.提示))
         End If
+    End Sub
+
+    'MOS温度传感器上拉电阻
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        If ComCmd.WriteJZData <> 0 Then Exit Sub
+        Dim lngResult As UInt32 = RealTimeData(67)
+        lngResult = lngResult * 65536
+        lngResult = lngResult + RealTimeData(66)
+        If lngResult = 0 Or lngResult = 4294967295 Then Exit Sub
+        ReDim JZDataBuf(0)
+        Try
+            JZDataBuf(0) = NumericUpDown9.Value - (lngResult - Cint16(JZSJData(15)))
+        Catch ex As Exception
+        End Try
+
+        If JZDataBuf(0) >= -200 And JZDataBuf(0) <= 200 Then
+            ComCmd.WriteJZData = Mod_Enum_HP16S100.CompanyJZAddr + Mod_Enum_HP16S100.CompanyJZ.NTC温度传感器5上拉电阻校准
+            Err.SetError(NumericUpDown9, "")
+        Else
+            MsgBox(Info(info_Text.误差太大_不能写入), MsgBoxStyle.Information, Info(info_Text.提示))
+        End If
+    End Sub
+
+    '环境温度传感器上拉电阻
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+        If ComCmd.WriteJZData <> 0 Then Exit Sub
+        Dim lngResult As UInt32 = RealTimeData(69)
+        lngResult = lngResult * 65536
+        lngResult = lngResult + RealTimeData(68)
+        If lngResult = 0 Or lngResult = 4294967295 Then Exit Sub
+        ReDim JZDataBuf(0)
+        Try
+            JZDataBuf(0) = NumericUpDown10.Value - (lngResult - Cint16(JZSJData(17)))
+        Catch ex As Exception
+        End Try
+
+        If JZDataBuf(0) >= -200 And JZDataBuf(0) <= 200 Then
+            ComCmd.WriteJZData = Mod_Enum_HP16S100.CompanyJZAddr + Mod_Enum_HP16S100.CompanyJZ.NTC温度传感器6上拉电阻校准
+            Err.SetError(NumericUpDown10, "")
+        Else
+            MsgBox(Info(info_Text.误差太大_不能写入), MsgBoxStyle.Information, Info(info_Text.提示))
+        End If
+    End Sub
+
+    '温度传感器1开路修正
+    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
+        If ComCmd.WriteJZData <> 0 Then Exit Sub
+        ReDim JZDataBuf(0)
+        JZDataBuf(0) = 1
+        ComCmd.WriteJZData = Mod_Enum_HP16S100.CompanyJZAddr + Mod_Enum_HP16S100.CompanyJZ.NTC温度传感器1分压修正
+    End Sub
+
+    '温度传感器2开路修正
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
+        If ComCmd.WriteJZData <> 0 Then Exit Sub
+        ReDim JZDataBuf(0)
+        JZDataBuf(0) = 1
+        ComCmd.WriteJZData = Mod_Enum_HP16S100.CompanyJZAddr + Mod_Enum_HP16S100.CompanyJZ.NTC温度传感器2分压修正
+    End Sub
+
+    '温度传感器3开路修正
+    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
+        If ComCmd.WriteJZData <> 0 Then Exit Sub
+        ReDim JZDataBuf(0)
+        JZDataBuf(0) = 1
+        ComCmd.WriteJZData = Mod_Enum_HP16S100.CompanyJZAddr + Mod_Enum_HP16S100.CompanyJZ.NTC温度传感器3分压修正
+    End Sub
+
+    '设置剩余容量
+    Private Sub Button30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button30.Click
+        If ComCmd.WriteJZData <> 0 Then Exit Sub
+        ReDim JZDataBuf(0)
+        ' Sent in hundredths of an Ah, as Label53 reads it.
+        JZDataBuf(0) = NumericUpDown14.Value * 100
+        ComCmd.WriteJZData = Mod_Enum_HP16S100.MonitorAddr + Mod_Enum_HP16S100.JianKong.剩余容量Ah
+    End Sub
+
+    '设置循环次数
+    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
+        If ComCmd.WriteJZData <> 0 Then Exit Sub
+        ReDim JZDataBuf(0)
+        JZDataBuf(0) = NumericUpDown3.Value
+        ComCmd.WriteJZData = Mod_Enum_HP16S100.MonitorAddr + Mod_Enum_HP16S100.JianKong.循环次数
     End Sub
 
 #End Region
