@@ -38,14 +38,14 @@ Public Class EditConfig_
         LblView.TextAlign = ContentAlignment.MiddleLeft
         LblRange.AutoSize = False
         LblRange.TextAlign = ContentAlignment.MiddleLeft
-        Controls.AddRange(New Control() {LblName, Track, Num, LblView, LblRange})
+        Controls.AddRange(New Control() {LblName, Track, Num, LblRange, LblView})
         Size = New Size(737, 29)
         DoLayout()
     End Sub
 
     Private Sub DoLayout()
         Num.SetBounds(335 + _CNumRightMove, 4, 70, 21)
-        LblView.SetBounds(Num.Right + 5, 3, 110, 22)
+        LblView.SetBounds(Num.Right + 5, 3, 100, 22)
         LblRange.SetBounds(LblView.Right + 5 + _CRangeRightMove, 3, 150, 22)
     End Sub
 
