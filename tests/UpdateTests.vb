@@ -45,9 +45,10 @@ Public Class UpdateTests
     End Function
 
     <Fact>
-    Public Sub ReadsReleaseNotesFromServer()
+    Public Sub NewerVersionOffersUpgrade()
         Dim f = OpenCheck("127.0.0.1:" & Srv.Port)
-        Assert.Equal(HAT.Frm_UpDate.ReturnInfo.OK, f.ReadInformation())
+        Assert.Equal("Current Version:V1.0.0.0" & vbCrLf & "Latest  Version:V1.0.0.1", f.Label1.Text)
+        Assert.True(f.Button1.Enabled)
         Assert.Equal("V1.0.0.1  2026-12-01", f.TreeView1.Nodes(0).Text)
         Assert.Equal("Communication page display fixed", f.TreeView1.Nodes(0).Nodes(0).Text)
         f.Close()
