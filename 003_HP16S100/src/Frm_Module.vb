@@ -71,6 +71,7 @@ Public Class Frm_Module
     Try
 
 
+      CheckBox1.Checked = IFWriteContrPassword
       TextBox1.Text = BigConfig_Module.ConfigList(0).IndataValue
       ComboBox13.SelectedIndex = BigConfig_Module.ConfigList(16).IndataValue
       ' Any stored value other than 1 shows as unchecked. WriteValue then saves it as 0.

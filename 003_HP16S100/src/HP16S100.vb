@@ -237,7 +237,6 @@ Public Class HP16S100
         Try
             xmlDoc.Load(FileName)
             Dim Node As XmlNode = xmlDoc.SelectSingleNode("//ConName")
-            ModName = "HAT360"
             ReadOrNot = True
             frmMain.Text = ModName + "  V" + Application.ProductVersion
             Node = xmlDoc.SelectSingleNode("//IFWriteContrPassword")
@@ -251,6 +250,7 @@ Public Class HP16S100
             ReadValueFlag = True
             fr.Enabled = False
             fr.Enabled = True
+            ReadValueFlag = False
             Return True
         Catch ex As Exception
             Return False

@@ -4,8 +4,8 @@ Public Class Frm_DataAnalysis
 
     Public Delegate Sub de_ReadLog_Small()
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
-        ' An empty first cell means no records have been loaded.
-        If Trim(DataGridView1.Rows(0).Cells(0).Value) = "" Then Exit Sub
+        ' No rows means no records have been loaded.
+        If DataGridView1.Rows.Count = 0 Then Exit Sub
         ' Column 6 is the button column, and RowIndex -1 is the header row.
         If e.RowIndex > -1 And e.ColumnIndex = 6 Then
             ' Clicks are ignored while an earlier detail request is still pending.
@@ -105,8 +105,8 @@ Public Class Frm_DataAnalysis
             Dim Filename As String
             Dim FilePath As Integer
             Dim i As Integer = 0
-            ' Same rule as the cell click: with an empty first cell there is nothing to export.
-            If Trim(DataGridView1.Rows(0).Cells(0).Value) = "" Then
+            ' Same rule as the cell click: with no rows there is nothing to export.
+            If DataGridView1.Rows.Count = 0 Then
                 MsgBox(Info(info_Text.没有要保存的内容), MsgBoxStyle.Information, Info(info_Text.提示))
                 Exit Sub
             End If
