@@ -6,30 +6,15 @@ Public Class CalibrationTests
         Me.Sim = sim
     End Sub
 
-    Private Function Open(ByVal node As String) As Global.HP16S100.Form1
-        Dim main = ProgramTests.StartProgram(1)
-        Common.ComCmd.isOpen = True
-        main.TreeView1.SelectedNode = main.TreeView1.Nodes.Find(node, True)(0)
-        Assert.True(Dialogs.WaitFor(Function() Not Common.ComData_Err And Global.HP16S100.RealTimeData(1) <> 0))
-        Return main
-    End Function
-
     Friend Shared Sub EnterPassword(ByVal f As Form)
         Dim pw = CType(f, Global.HP16S100.InPW)
         pw.PasswordTextBox.Text = "1234"
         pw.OK.PerformClick()
     End Sub
 
-    Private Sub Close(ByVal main As Global.HP16S100.Form1)
-        Common.ComCmd.isOpen = False
-        Global.HP16S100.SoftPassword = 318
-        main.Close()
-        Common.COM.Open()
-    End Sub
-
     <Fact>
     Public Sub CalibrationWritesCyclesAndRefusesTooLargeCorrection()
-        Dim main = Open("DataAdjust")
+        Dim main = ProgramTests.Start("DataAdjust")
         Dim page = CType(Common.fr, Global.HP16S100.frm_Adjust)
         Try
             Using d As New Dialogs With {.OnForm = AddressOf EnterPassword}
@@ -44,14 +29,14 @@ Public Class CalibrationTests
                 Assert.Equal(0UI, Common.ComCmd.WriteJZData)
             End Using
         Finally
-            Close(main)
+            ProgramTests.Quit(main)
         End Try
     End Sub
 
     <Fact>
     Public Sub DateTimePageSetsModuleClockToPcClock()
         Sim.Send("set 210 2020")
-        Dim main = Open("TimeAdjust")
+        Dim main = ProgramTests.Start("TimeAdjust")
         Try
             Using d As New Dialogs With {.OnForm = AddressOf EnterPassword}
                 Assert.True(Dialogs.WaitFor(Function() Global.HP16S100.RealTimeData(80) = 2020))
@@ -59,7 +44,7 @@ Public Class CalibrationTests
                 Assert.True(Dialogs.WaitFor(Function() Global.HP16S100.RealTimeData(80) = Now.Year And Global.HP16S100.RealTimeData(81) = Now.Month And Global.HP16S100.RealTimeData(82) = Now.Day))
             End Using
         Finally
-            Close(main)
+            ProgramTests.Quit(main)
         End Try
     End Sub
 End Class

@@ -7,26 +7,6 @@ Public Class ConfigTests
         Me.Sim = sim
     End Sub
 
-    ''' <summary>Starts the program in English with the link open (Form1's timer runs Main_Cycle) on the page of the node.</summary>
-    Private Shared Function Start(ByVal node As String) As Global.HP16S100.Form1
-        Dim main = ProgramTests.StartProgram(1)
-        Common.ComCmd.isOpen = True
-        Go(main, node)
-        Assert.True(Dialogs.WaitFor(Function() Not Common.ComData_Err And Global.HP16S100.RealTimeData(1) <> 0))
-        Return main
-    End Function
-
-    Private Shared Sub Go(ByVal main As Global.HP16S100.Form1, ByVal node As String)
-        main.TreeView1.SelectedNode = main.TreeView1.Nodes.Find(node, True)(0)
-    End Sub
-
-    Private Shared Sub Close(ByVal main As Global.HP16S100.Form1)
-        Common.ComCmd.isOpen = False
-        main.Close()
-        Common.ModAddr = 1
-        Common.COM.Open()
-    End Sub
-
     ''' <summary>Menu Read configuration: RConfig, then the cycle reads the three blocks.</summary>
     Private Shared Sub Read(ByVal d As Dialogs)
         Common.ComCmd.RConfig = True
@@ -47,7 +27,7 @@ Public Class ConfigTests
 
     <Fact>
     Public Sub ReadFillsConfigurationAndOpenPage()
-        Dim main = Start("ChargeOver")
+        Dim main = ProgramTests.Start("ChargeOver")
         Try
             Using d As New Dialogs
                 Read(d)
@@ -55,20 +35,20 @@ Public Class ConfigTests
                 Assert.Equal(3500L, CType(Common.fr, Global.HP16S100.Frm_ChargeOver).EditConfig_1.CValue)
             End Using
         Finally
-            Close(main)
+            ProgramTests.Quit(main)
         End Try
     End Sub
 
     <Fact>
     Public Sub WriteSendsOnlyTheChangedValueAndOnlyWithThePassword()
-        Dim main = Start("ChargeOver")
+        Dim main = ProgramTests.Start("ChargeOver")
         Try
             Using d As New Dialogs
                 Read(d)
                 Dim before = Regs()
                 CType(Common.fr, Global.HP16S100.Frm_ChargeOver).EditConfig_1.CValue = 3520
-                Go(main, "Battery")
-                Go(main, "ChargeOver")
+                ProgramTests.Go(main, "Battery")
+                ProgramTests.Go(main, "ChargeOver")
                 Assert.Equal(3520L, CType(Common.fr, Global.HP16S100.Frm_ChargeOver).EditConfig_1.CValue)
                 Dim answer = Sub(pw As String)
                                  d.OnForm = Sub(f) f.BeginInvoke(Sub()
@@ -90,8 +70,7 @@ Public Class ConfigTests
             End Using
         Finally
             Sim.Send("set 2301 3500")
-            Global.HP16S100.SoftPassword = 318
-            Close(main)
+            ProgramTests.Quit(main)
         End Try
     End Sub
 
@@ -127,7 +106,7 @@ Public Class ConfigTests
 
     <Fact>
     Public Sub AddressSetMovesModuleAndLink()
-        Dim main = Start("Module")
+        Dim main = ProgramTests.Start("Module")
         Try
             Dim page = CType(Common.fr, Global.HP16S100.Frm_Module)
             page.ComboBox7.SelectedIndex = 0
@@ -139,7 +118,7 @@ Public Class ConfigTests
             Assert.Equal(5US, Common.InData(0))
         Finally
             Common.ReadWriteData(5, 6, 2019, 1)
-            Close(main)
+            ProgramTests.Quit(main)
         End Try
     End Sub
 End Class

@@ -11,6 +11,27 @@ Public Class ProgramTests
         Return main
     End Function
 
+    ''' <summary>Starts the program in English with the link open (Form1's timer runs Main_Cycle) on the page of the node.</summary>
+    Friend Shared Function Start(ByVal node As String) As Global.HP16S100.Form1
+        Dim main = StartProgram(1)
+        Common.ComCmd.isOpen = True
+        Go(main, node)
+        Assert.True(Dialogs.WaitFor(Function() Not Common.ComData_Err And Global.HP16S100.RealTimeData(1) <> 0))
+        Return main
+    End Function
+
+    Friend Shared Sub Go(ByVal main As Global.HP16S100.Form1, ByVal node As String)
+        main.TreeView1.SelectedNode = main.TreeView1.Nodes.Find(node, True)(0)
+    End Sub
+
+    Friend Shared Sub Quit(ByVal main As Global.HP16S100.Form1)
+        Common.ComCmd.isOpen = False
+        Global.HP16S100.SoftPassword = 318
+        main.Close()
+        Common.ModAddr = 1
+        Common.COM.Open()
+    End Sub
+
     Private Shared Function AllNodes(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
         Return nodes.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(AllNodes(n.Nodes)))
     End Function
