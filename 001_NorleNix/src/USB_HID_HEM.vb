@@ -39,10 +39,6 @@ Public Module USB_HID_HEM
         End If
     End Sub
 
-    Public Function IsOpen() As Boolean
-        Return Device IsNot Nothing
-    End Function
-
     Private Sub ReadLoop(ByVal state As Object)
         Dim stream As System.IO.FileStream = state
         Dim report(ReportLength - 1) As Byte
