@@ -121,4 +121,20 @@ Public Class ConfigTests
             ProgramTests.Quit(main)
         End Try
     End Sub
+    ''' <summary>Factory Data Reset on the calibration page: coil 8 with AA55, then Read shows the defaults.</summary>
+    <Fact>
+    Public Sub FactoryResetRestoresDefaults()
+        Sim.Send("set 2301 3520")
+        Dim main = ProgramTests.Start("DataAdjust")
+        Try
+            Using d As New Dialogs
+                CType(Common.fr, Global.HP16S100.frm_Adjust).Button50.PerformClick()
+                Assert.True(Dialogs.WaitFor(Function() Common.ComCmd.RemoteControl = 0))
+                Read(d)
+                Assert.Equal(3500L, CLng(Global.HP16S100.BigConfig_Protect.ConfigList(1).IndataValue))
+            End Using
+        Finally
+            ProgramTests.Quit(main)
+        End Try
+    End Sub
 End Class

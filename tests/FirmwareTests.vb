@@ -1,22 +1,36 @@
 <Collection("Module")>
 Public Class FirmwareTests
+    Private ReadOnly Sim As SimModule
+
+    Public Sub New(ByVal sim As SimModule)
+        Me.Sim = sim
+    End Sub
+
     ''' <summary>Firmware update from the menu's file: Form1's cycle enters boot mode, writes the file, leaves boot mode.</summary>
     <Fact>
-    Public Sub UpdateWritesFileThenReportsSuccessOrFailure()
+    Public Sub UpdateWritesFileToFlashAndEmptyFileWritesNothing()
         Dim main = ProgramTests.Start("Module")
         Dim file As String = System.IO.Path.GetTempFileName()
+        Dim succeeded As Boolean = False
+        Dim onSuccess As Global.HP16S100.WorkMain_HP16S100.UpdateSuccessEventHandler = Sub() succeeded = True
+        AddHandler Global.HP16S100.WorkMain_HP16S100.UpdateSuccess, onSuccess
         Try
             Using d As New Dialogs
-                System.IO.File.WriteAllBytes(file, Enumerable.Range(0, 3000).Select(Function(i) CByte(i And &HFF)).ToArray())
+                Dim image = Enumerable.Range(0, 3000).Select(Function(i) CByte(i * 7 And &HFF)).ToArray()
+                System.IO.File.WriteAllBytes(file, image)
                 Global.HP16S100.UpDateFileName = file
                 Common.ComCmd.ReadyUpDate = True
                 Assert.True(Dialogs.WaitFor(Function() Not Common.ComCmd.ReadyUpDate, 60))
+                Assert.True(succeeded)
                 Assert.Equal({Global.HP16S100.Info(Global.HP16S100.info_Text.升级成功)}, d.Texts.ToArray())
-                Global.HP16S100.UpDateFileName = file & ".none"
+                Assert.Equal(image, Sim.Flash())
+                System.IO.File.WriteAllBytes(file, {})
                 Assert.False(Global.HP16S100.StartUpdate())
                 Assert.Equal(Global.HP16S100.Info(Global.HP16S100.info_Text.升级失败), d.Texts.Last())
+                Assert.Equal(image, Sim.Flash())
             End Using
         Finally
+            RemoveHandler Global.HP16S100.WorkMain_HP16S100.UpdateSuccess, onSuccess
             ProgramTests.Quit(main)
             System.IO.File.Delete(file)
         End Try

@@ -2,6 +2,11 @@ Public Class ProgramTests
     ''' <summary>Starts the program as My.MyApplication does: the update check first, which reads Init.xml and shows Form1.</summary>
     Friend Shared Function StartProgram(ByVal language As Integer) As Global.HP16S100.Form1
         System.IO.File.WriteAllText(Common.InitFileName(), "<Init><Language>" & language & "</Language><StartUpdate>0</StartUpdate><ModAddr>1</ModAddr></Init>")
+        Return Launch()
+    End Function
+
+    ''' <summary>What My.MyApplication's Startup does with the Init.xml there is.</summary>
+    Friend Shared Function Launch() As Global.HP16S100.Form1
         Dim main As New Global.HP16S100.Form1
         Common.frmMain = main
         HAT.Define.Click_OnLineUpdate = False

@@ -24,6 +24,12 @@ Public Class SimModule
         Threading.Thread.Sleep(300)
     End Sub
 
+    ''' <summary>The stand-in's flash image: the bytes the program wrote with function 10, in address order.</summary>
+    Public Function Flash() As Byte()
+        Send("flash " & Cable & "/flash")
+        Return System.IO.File.ReadAllBytes(Cable & "/flash")
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Common.COM.Close()
         Sim.Kill()

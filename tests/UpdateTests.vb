@@ -71,4 +71,37 @@ Public Class UpdateTests
         Assert.Equal(2, CInt(f.ChkVersionType("1.0.0.10", "1.0.0.1")))
         Assert.Equal(3, CInt(f.ChkVersionType("1.0.0.0", "1.0")))
     End Sub
+    ''' <summary>The check at start: no server opens the main window at once; a newer version shows the dialog; "Don't remind anymore" is kept for the next start.</summary>
+    <Fact>
+    Public Sub StartShowsNewerVersionUntilToldNotToRemind()
+        Dim l As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim closedPort As Integer = CType(l.LocalEndpoint, System.Net.IPEndPoint).Port
+        l.Stop()
+        Dim checks = Function() Application.OpenForms.OfType(Of HAT.Frm_UpDate)().Where(Function(f) f.Visible).ToArray()
+        Dim main As Global.HP16S100.Form1 = Nothing
+        Try
+            System.IO.File.WriteAllText(Common.InitFileName(), "<Init><Language>1</Language><UpdateHost>127.0.0.1:" & closedPort & "</UpdateHost></Init>")
+            main = ProgramTests.Launch()
+            Assert.True(main.Visible)
+            Assert.Empty(checks())
+            main.Close()
+            System.IO.File.WriteAllText(Common.InitFileName(), "<Init><Language>1</Language><UpdateHost>127.0.0.1:" & Srv.Port & "</UpdateHost></Init>")
+            main = ProgramTests.Launch()
+            Assert.False(main.Visible)
+            Dim check = checks().Single()
+            Assert.Equal("Current Version:V1.0.0.0" & vbCrLf & "Latest  Version:V1.0.0.1", check.Label1.Text)
+            check.CheckBox1.Checked = True
+            check.Button2.PerformClick()
+            Assert.True(main.Visible)
+            Assert.Empty(checks())
+            main.Close()
+            main = ProgramTests.Launch()
+            Assert.True(main.Visible)
+            Assert.Empty(checks())
+        Finally
+            main.Close()
+            System.IO.File.Delete(Common.InitFileName())
+        End Try
+    End Sub
 End Class
