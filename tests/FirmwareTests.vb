@@ -16,14 +16,20 @@ Public Class FirmwareTests
         AddHandler Global.HP16S100.WorkMain_HP16S100.UpdateSuccess, onSuccess
         Try
             Using d As New Dialogs
-                Dim image = Enumerable.Range(0, 3000).Select(Function(i) CByte(i * 7 And &HFF)).ToArray()
-                System.IO.File.WriteAllBytes(file, image)
-                Global.HP16S100.UpDateFileName = file
-                Common.ComCmd.ReadyUpDate = True
-                Assert.True(Dialogs.WaitFor(Function() Not Common.ComCmd.ReadyUpDate, 60))
-                Assert.True(succeeded)
-                Assert.Equal({Global.HP16S100.Info(Global.HP16S100.info_Text.升级成功)}, d.Texts.ToArray())
-                Assert.Equal(image, Sim.Flash())
+                Dim image() As Byte = {}
+                ' A second update in the same session enters boot mode again: the module takes no flash write outside it.
+                For Each seed In {7, 13}
+                    image = Enumerable.Range(0, 3000).Select(Function(i) CByte(i * seed And &HFF)).ToArray()
+                    System.IO.File.WriteAllBytes(file, image)
+                    Global.HP16S100.UpDateFileName = file
+                    succeeded = False
+                    d.Texts.Clear()
+                    Common.ComCmd.ReadyUpDate = True
+                    Assert.True(Dialogs.WaitFor(Function() Not Common.ComCmd.ReadyUpDate, 60))
+                    Assert.True(succeeded)
+                    Assert.Equal({Global.HP16S100.Info(Global.HP16S100.info_Text.升级成功)}, d.Texts.ToArray())
+                    Assert.Equal(image, Sim.Flash())
+                Next
                 System.IO.File.WriteAllBytes(file, {})
                 Assert.False(Global.HP16S100.StartUpdate())
                 Assert.Equal(Global.HP16S100.Info(Global.HP16S100.info_Text.升级失败), d.Texts.Last())

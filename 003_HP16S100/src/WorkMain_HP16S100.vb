@@ -730,6 +730,8 @@ Module WorkMain_HP16S100
                                 ComCmd.ReadyUpDate = True
 
                             Else
+                                '已退出BOOT, 下次升级重新进入
+                                IsBoot = False
                                 RaiseEvent UpdateSuccess()
                                 ComCmd.ReadyUpDate = False
                                 MsgBox(Info(info_Text.升级成功), vbInformation,
