@@ -21,7 +21,7 @@ rm -f "$CABLE/sim.in"; mkfifo "$CABLE/sim.in"
 mono stubs/BmsSim/bin/Debug/net48/BmsSim.exe --serial "$CABLE/ttyBMS" --usb "$CABLE/usbBMS" <"$CABLE/sim.in" >"$CABLE/sim.log" &
 sim=$!
 exec 3>"$CABLE/sim.in"
-python3 -m http.server --bind 127.0.0.1 "$UPDATE_PORT" --directory stubs/update >/dev/null 2>&1 &
+python3 stubs/update/serve.py "$UPDATE_PORT" >/dev/null 2>&1 &
 web=$!
 trap cleanup EXIT
 

@@ -117,6 +117,11 @@ Public Class EventTests
             Assert.False(Global.HP16S100.Mod_RealTimeEvent_HPS16100.timer_RealTimeEnabled())
             Assert.Equal(count, Global.HP16S100.Mod_RealTimeEvent_HPS16100.realTimeList.Count)
             Assert.Equal(3, System.IO.File.ReadAllLines(file).Length)
+            Global.HP16S100.Mod_RealTimeEvent_HPS16100.disposeTimer_RealTime()
+            Global.HP16S100.Mod_RealTimeEvent_HPS16100.initTimer_RealTime()
+            Global.HP16S100.Mod_RealTimeEvent_HPS16100.startTimer_RealTime()
+            Assert.True(Global.HP16S100.Mod_RealTimeEvent_HPS16100.timer_RealTimeEnabled())
+            Global.HP16S100.Mod_RealTimeEvent_HPS16100.stopTimer_RealTime()
         Finally
             Global.HP16S100.Mod_RealTimeEvent_HPS16100.isWriteFile = False
             System.IO.File.Delete(file)

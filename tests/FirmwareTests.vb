@@ -6,9 +6,11 @@ Public Class FirmwareTests
         Me.Sim = sim
     End Sub
 
-    ''' <summary>Firmware update from the menu's file: Form1's cycle enters boot mode, writes the file, leaves boot mode.</summary>
+    ''' <summary>Firmware update from the menu's file: Form1's cycle enters boot mode, writes the file, leaves boot mode; the link gets the user's settings back, also after a failure.</summary>
     <Fact>
     Public Sub UpdateWritesFileToFlashAndEmptyFileWritesNothing()
+        Common._Parity = IO.Ports.Parity.Even
+        Common.COM.Parity = IO.Ports.Parity.Even
         Dim main = ProgramTests.Start("Module")
         Dim file As String = System.IO.Path.GetTempFileName()
         Dim succeeded As Boolean = False
@@ -30,13 +32,18 @@ Public Class FirmwareTests
                     Assert.Equal({Global.HP16S100.Info(Global.HP16S100.info_Text.升级成功)}, d.Texts.ToArray())
                     Assert.Equal(image, Sim.Flash())
                 Next
+                Assert.Equal(IO.Ports.Parity.Even, Common.COM.Parity)
                 System.IO.File.WriteAllBytes(file, {})
-                Assert.False(Global.HP16S100.StartUpdate())
+                Common.ComCmd.ReadyUpDate = True
+                Assert.True(Dialogs.WaitFor(Function() Not Common.ComCmd.ReadyUpDate))
                 Assert.Equal(Global.HP16S100.Info(Global.HP16S100.info_Text.升级失败), d.Texts.Last())
+                Assert.True(Dialogs.WaitFor(Function() Common.COM.Parity = IO.Ports.Parity.Even))
                 Assert.Equal(image, Sim.Flash())
             End Using
         Finally
             RemoveHandler Global.HP16S100.WorkMain_HP16S100.UpdateSuccess, onSuccess
+            Common._Parity = IO.Ports.Parity.None
+            Common.COM.Parity = IO.Ports.Parity.None
             ProgramTests.Quit(main)
             System.IO.File.Delete(file)
         End Try

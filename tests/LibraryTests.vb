@@ -25,9 +25,32 @@ Public Class LibraryTests
         Assert.Equal("####", Common.GetMonitorValue(&H7FFE))
         Assert.Equal("25°C , 77°F", Common.GetTempValue(25))
         Assert.Equal("250kPa , 2.50 bar , 36.25 psi", Common.GetPressValue(250))
+        Assert.Equal("-20kPa , -0.20 bar , -2.90 psi", Common.GetPressValue(&HFFEC))
         Assert.True(Common.BitByteN(&H4, 2))
         Assert.False(Common.BitByteN(&H4, 1))
         Assert.True(Common.BitByteN(1, 16))
+    End Sub
+
+    <Fact>
+    Public Sub CurveGridFillsFromThePassedDocument()
+        Dim doc As New Xml.XmlDocument
+        doc.LoadXml("<Curves><Curve><PressCurve><C><Name>P1</Name><Point><P>(0,10)</P><P>(5,20)</P></Point></C></PressCurve></Curve></Curves>")
+        Dim grid As New DataGridView With {.ColumnCount = 4}
+        Mod_Curve.AddData(doc, grid)
+        Assert.Equal("P1", grid(2, 0).Value)
+        Assert.Equal(New Drawing.Point(5, 20), CType(grid.Rows(0).Tag, Common.CurveInfo).PointXY(1))
+    End Sub
+
+    <Fact>
+    Public Sub ExceptionMessageGoesToTheErrorLog()
+        Dim file As String = FileIO.SpecialDirectories.AllUsersApplicationData & "\Error.txt"
+        Dim msg As String = "fault " & Guid.NewGuid().ToString()
+        Common.debugPrint(msg, True)
+        Try
+            Assert.Contains(msg, System.IO.File.ReadAllText(file))
+        Finally
+            System.IO.File.Delete(file)
+        End Try
     End Sub
 
     <Fact>

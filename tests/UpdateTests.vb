@@ -9,7 +9,7 @@ Public Class UpdateServer
         Port = CType(l.LocalEndpoint, System.Net.IPEndPoint).Port
         l.Stop()
         Dim root As String = System.IO.Path.GetFullPath(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/update"))
-        Server = Process.Start(New ProcessStartInfo("python3", "-m http.server --bind 127.0.0.1 " & Port) With {.WorkingDirectory = root, .UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
+        Server = Process.Start(New ProcessStartInfo("python3", "serve.py " & Port) With {.WorkingDirectory = root, .UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
         For i As Integer = 1 To 50
             Try
                 Using c As New System.Net.Sockets.TcpClient("127.0.0.1", Port)
@@ -68,7 +68,9 @@ Public Class UpdateTests
         Assert.Equal(0, CInt(f.ChkVersionType("1.0.0.0", "V1.0.0.1")))
         Assert.Equal(1, CInt(f.ChkVersionType("1.0.1.0", "V1.0.0.9")))
         Assert.Equal(1, CInt(f.ChkVersionType("1.0.0.0", "1.0.0.0")))
-        Assert.Equal(2, CInt(f.ChkVersionType("1.0.0.10", "1.0.0.1")))
+        Assert.Equal(1, CInt(f.ChkVersionType("1.0.0.10", "1.0.0.9")))
+        Assert.Equal(0, CInt(f.ChkVersionType("1.0.0.9", "V1.0.0.10")))
+        Assert.Equal(2, CInt(f.ChkVersionType("1.0.a.0", "1.0.0.1")))
         Assert.Equal(3, CInt(f.ChkVersionType("1.0.0.0", "1.0")))
     End Sub
     ''' <summary>The check at start: no server opens the main window at once; a newer version shows the dialog; "Don't remind anymore" is kept for the next start.</summary>

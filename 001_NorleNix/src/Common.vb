@@ -390,7 +390,7 @@ Public Class Common
 
                 ' bar = kPa / 100 and psi = kPa × 0.145, so 250 kPa gives "2.50 bar" and "36.25
                 ' psi".
-                Return GetMonitorValue(PressValue) & "kPa , " & Format(PressValue / 100, "0.00") & " bar , " & Format(PressValue * 0.145, "0.00") & " psi"
+                Return GetMonitorValue(PressValue) & "kPa , " & Format(Cint16(PressValue) / 100, "0.00") & " bar , " & Format(Cint16(PressValue) * 0.145, "0.00") & " psi"
 
             End If
 
@@ -487,11 +487,12 @@ Public Class Common
 
         If exceptionFlag Or debugLogFile Then
             path = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData & "\Log.txt"
+            pathUserData = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData & "\Error.txt"
         End If
         If exceptionFlag And debugException = True Then
             Debug.Print(msg)
             Try
-                If FileLen(pathUserData) > 512 * 1024 Then
+                If System.IO.File.Exists(pathUserData) AndAlso FileLen(pathUserData) > 512 * 1024 Then
                     FileCopy(pathUserData, pathUserData & Format(Now(), "yyyyMMddHHmmss").ToString & ".txt")
                     System.IO.File.Create(pathUserData).Close()
                 End If
@@ -619,7 +620,7 @@ Public Class Common
     '        ByteNum    字节数
     Public Shared Function ReadWriteData(ByVal Addr As Byte, ByVal FunNum As Byte, _
      ByVal StartAddr As Integer, ByVal DataLeng As UShort, Optional ByVal ByteNum As UShort = 0) As Boolean
-        ' Sends one request and waits for the reply. Long FunNum 3 reads are split into chunks of
+        ' Sends one request and waits for the reply. Long FunNum 3/4 reads are split into chunks of
         ' 93 registers (USB) or 120 (serial). Results land in InData from index 0. Com_Hold is
         ' True while this runs, and ComData_Err mirrors the result.
         debugPrint("#############880 波特率" & COM.BaudRate & "停止位" & COM.StopBits)
@@ -656,8 +657,9 @@ TestCountNum:
             MaxLen = 120
         End If
         '需要循环的情况
-        If DataLeng > MaxLen And FunNum = 3 Then
-            ' Only FunNum 3 is split here; other codes send DataLeng as one request.
+        If DataLeng > MaxLen And (FunNum = 3 Or FunNum = 4) Then
+            ' Only register reads (FunNum 3 and 4) are split here; other codes send DataLeng as one
+            ' request.
             ReadLen = MaxLen  '每次循环的读取长度
         Else
             ReadLen = DataLeng
@@ -778,13 +780,14 @@ Read:
         Next
         ' Grows InData to hold this chunk at offset StartAddrTemp while keeping earlier chunks.
         ' This runs even when the CRC check below fails.
-        ReDim Preserve InData(num / 2 - 1 + StartAddrTemp)
+        ReDim Preserve InData((num + 1) \ 2 - 1 + StartAddrTemp)
         ' The CRC covers every byte but the last two, which hold it low byte first.
         If (A(ByteNum - 2) = CRCL) And (A(ByteNum - 1) = CRCH) Then
             For DataNum = 0 To num - 1 Step 2
                 ' Registers arrive high byte first, and each pair is packed into one UShort.
                 InData(DataNum / 2 + StartAddrTemp) = A(DataNum + pos)
-                InData(DataNum / 2 + StartAddrTemp) = (InData(DataNum / 2 + StartAddrTemp) << 8) + A(DataNum + pos + 1)
+                ' An odd last byte (a coil read) is packed high with a zero low byte.
+                InData(DataNum / 2 + StartAddrTemp) = (InData(DataNum / 2 + StartAddrTemp) << 8) + IIf(DataNum + 1 < num, A(DataNum + pos + 1), 0)
             Next
             flag = True
         End If

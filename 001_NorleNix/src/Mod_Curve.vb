@@ -8,7 +8,7 @@ Module Mod_Curve
     Public CurveFileName As String '传感器曲线文件
 
     ''' <summary>
-    ''' AddData searches this field for the Curve element.
+    ''' The loaded curve document.
     ''' </summary>
     Public xmlDoc As XmlDocument = Nothing
     ''' <summary>
@@ -34,7 +34,7 @@ Module Mod_Curve
         Dim CurveInfo As Common.CurveInfo
         ' Only the first Curve element is read. Each of its children is one curve type holding any
         ' number of curve entries.
-        Dim Node As XmlNode = xmlDoc.SelectSingleNode("//Curve")
+        Dim Node As XmlNode = xmlD.SelectSingleNode("//Curve")
         If Not (Node Is Nothing) Then
 
             NodeArray = Node.ChildNodes

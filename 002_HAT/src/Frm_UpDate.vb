@@ -3,8 +3,8 @@ Imports System.Xml
 Imports NorleNix
 
 Public Class Frm_UpDate
-    Private httpURL_XML As String = "http://www.vendor.example/data/download/HEM4100.xml" '更新XML路径
-    Private httpURL_Exe As String = "http://www.vendor.example/data/download/HEM4100" '更新Exe路径
+    Private httpURL_XML As String = "https://www.vendor.example/data/download/HEM4100.xml" '更新XML路径
+    Private httpURL_Exe As String = "https://www.vendor.example/data/download/HEM4100" '更新Exe路径
     Private httpIP_Ping As String = "203.0.113.10"
     Dim xmlDoc As New XmlDocument()
     Dim selectedNode As XmlNode
@@ -326,7 +326,7 @@ Public Class Frm_UpDate
     '验证版本号类型
     '返回：0,有新版本;1,已经是最新版本,2,当前版本号有误,3,最新版本号有误
     Public Function ChkVersionType(ByVal Ver1 As String, ByVal Ver2 As String) As Byte
-        Dim re As String = "^(\d\.){3}\d$"
+        Dim re As String = "^(\d+\.){3}\d+$"
         Dim reg As New System.Text.RegularExpressions.Regex(re)
         Dim Verarry1() As String
         Dim Verarry2() As String

@@ -39,8 +39,8 @@ Module Common_HP16S100
 
 ReWriteAll:
         ' A frame holds at most 93 registers over USB. On serial it holds 40 at 2400/4800 baud and
-        ' 120 otherwise. Only function 3 requests are split: 250 registers at 9600 baud go out as
-        ' 120, 120 and 10, at offsets Y = 0, 120 and 240.
+        ' 120 otherwise. Only function 3 and 4 requests are split: 250 registers at 9600 baud go out
+        ' as 120, 120 and 10, at offsets Y = 0, 120 and 240.
         If USB_Com Then
             Z = 93
             ' On USB the address byte is replaced by a rolling counter from 1 to 255 (255 wraps to
@@ -59,7 +59,7 @@ ReWriteAll:
             End If
         End If
 
-        If DataLeng > Z And FunNum = 3 Then
+        If DataLeng > Z And (FunNum = 3 Or FunNum = 4) Then
             C = Z
         Else
             C = DataLeng
@@ -223,6 +223,7 @@ ReWriteHalf:
         If Flag = False Then
             Trial -= 1
             If Trial > 0 Then GoTo ReWriteHalf
+            GoTo fault
         End If
 
         ' This moves on to the next chunk. Y advances the register offset both in the request and
@@ -282,7 +283,7 @@ ReWriteAll:
             End If
         End If
 
-        If DataLeng > Z And FunNum = 3 Then
+        If DataLeng > Z And (FunNum = 3 Or FunNum = 4) Then
             C = Z
         Else
             C = DataLeng
@@ -424,6 +425,7 @@ ReWriteHalf:
         If Flag = False Then
             Trial -= 1
             If Trial > 0 Then GoTo ReWriteHalf
+            GoTo fault
         End If
 
 
@@ -432,6 +434,7 @@ ReWriteHalf:
                 Y = Y + Z
                 DataLeng = DataLeng - Z
                 ByteNum = 0
+                Trial = 3
                 GoTo ReWriteAll
             End If
         End If
@@ -642,6 +645,7 @@ WildRWIN:
         If DataLeng > indexSub Then
             X = X + indexSub
             DataLeng = DataLeng - indexSub
+            Trial = 3
             GoTo URAPG
         End If
 
@@ -1325,9 +1329,9 @@ fault:
                 Return GetMonitorValue(PressValue) & "kPa , " & GetMonitorValue(PressValue) & " bar , " & GetMonitorValue(PressValue) & " psi"
             Else
                 If ShortFlag Then
-                    Return GetMonitorValue(PressValue) & "kPa , " & Format(PressValue / 100, "0.0") & " bar , " & Format(PressValue * 0.145, "0.0") & " psi"
+                    Return GetMonitorValue(PressValue) & "kPa , " & Format(Cint16(PressValue) / 100, "0.0") & " bar , " & Format(Cint16(PressValue) * 0.145, "0.0") & " psi"
                 Else
-                    Return GetMonitorValue(PressValue) & "kPa , " & Format(PressValue / 100, "0.00") & " bar , " & Format(PressValue * 0.145, "0.00") & " psi"
+                    Return GetMonitorValue(PressValue) & "kPa , " & Format(Cint16(PressValue) / 100, "0.00") & " bar , " & Format(Cint16(PressValue) * 0.145, "0.00") & " psi"
                 End If
             End If
         End If
@@ -1397,6 +1401,7 @@ fault:
         Catch ex As Exception
             Com.DropDownWidth = wMax
         End Try
+        g.Dispose()
     End Sub
     ''' <summary>
     ''' As in BitState, d1 And 15 keeps the bit number within 0 to 15.
@@ -1427,8 +1432,8 @@ fault:
 
     ''' <summary>
     ''' Exception messages, with debugException on, skip the debugFlag check. Both files sit in the
-    ''' all-users application data folder and are only appended to when they already exist. Log.txt
-    ''' is checked with File.Exists, and FileLen on a missing Error.txt throws into the empty Catch.
+    ''' all-users application data folder. Error.txt is created when missing; Log.txt is only
+    ''' appended to when it already exists.
     ''' </summary>
     Public Sub debugPrint(ByVal msg As String, Optional ByVal exceptionFlag As Boolean = False)
         Dim logFilePath As String = ""
@@ -1442,7 +1447,7 @@ fault:
             System.Diagnostics.Debug.Print(msg)
             Try
                 '如果Error.txt文件大于0.5MB，则复制至“Error”名称加当前时间的文件
-                If FileLen(EerrorFilePath) > 512 * 1024 Then
+                If File.Exists(EerrorFilePath) AndAlso FileLen(EerrorFilePath) > 512 * 1024 Then
                     FileCopy(EerrorFilePath, EerrorFilePath + Format(Now(), "yyyyMMddHHmmss").ToString & ".txt")
                     File.Create(EerrorFilePath).Close()
                 End If

@@ -63,7 +63,7 @@ Public Class HP16S100
                 End With
                 TV.Nodes.Add("Adjust", "模塊校準")
                 With TV.Nodes("Adjust").Nodes
-                    .Add("TimeAdjust", "通信設置")
+                    .Add("TimeAdjust", "日期/時間及累計數據")
                     .Add("Comm", "通讯设置")
                     .Add("DataAdjust", "數據校準")
                 End With
@@ -237,6 +237,7 @@ Public Class HP16S100
         Try
             xmlDoc.Load(FileName)
             Dim Node As XmlNode = xmlDoc.SelectSingleNode("//ConName")
+            ModName = Node.InnerText
             ReadOrNot = True
             frmMain.Text = ModName + "  V" + Application.ProductVersion
             Node = xmlDoc.SelectSingleNode("//IFWriteContrPassword")

@@ -105,6 +105,7 @@ Module Mod_RealTimeEvent_HPS16100
         End If
 
         timer_RealTime.Dispose()
+        timer_RealTime = Nothing
     End Sub
 
     Public Sub startTimer_RealTime()
@@ -156,7 +157,9 @@ Module Mod_RealTimeEvent_HPS16100
                             If num_realTimeLog = 0 Then
                                 fileSW.WriteLine(",,,,,,,,,," & ",,,,,,,,,," & ",,,,,,,,,," & ",,,,,,,,,," & ",,")
                             End If
-                            fileSW.WriteLine(AddrealTimeList())
+                            ' The row is empty when logging was turned off since the check above.
+                            Dim row As String = AddrealTimeList()
+                            If row <> "" Then fileSW.WriteLine(row)
                         End Using
                     Else
                         ' A new file restarts the CSV Num column. AddrealTimeList increments the
@@ -183,7 +186,8 @@ Module Mod_RealTimeEvent_HPS16100
                                 headstr += s + ","
                             Next
                             fileSW.WriteLine(headstr)
-                            fileSW.WriteLine(AddrealTimeList())
+                            Dim row As String = AddrealTimeList()
+                            If row <> "" Then fileSW.WriteLine(row)
                         End Using
                     End If
                 Catch ex As Exception

@@ -41,6 +41,10 @@ Module WorkMain_HP16S100
             debugPrint("切换了_StopBit @@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@", False)
         End If
 
+        If COM.Parity <> _Parity Then
+            COM.Parity = _Parity
+        End If
+
 
         Select Case workNum
             Case 1

@@ -174,6 +174,7 @@ Public Class Frm_DataAnalysis
         tempform.Tag = MoreEventRecord_Small
         tempform.ShowDialog()
         tempform.Close()
+        tempform.Dispose()
     End Sub
     Public Delegate Sub De_ReadLog()
     Public Sub UI_ReadLog()
