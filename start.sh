@@ -7,7 +7,7 @@ cd "$(dirname "$0")"
 root=$PWD
 CABLE=${CABLE:-/tmp/bmscable}
 UPDATE_PORT=${UPDATE_PORT:-8090}
-exe=003_HP16S100/src/bin/Debug/net48/HP16S100.exe
+exe=HP16S100/bin/Debug/net48/HP16S100.exe
 dotnet build HP16S100.sln -nologo -v q >/dev/null || { echo "start.sh: build failed" >&2; exit 1; }
 gcc -shared -fPIC -o stubs/serial/ptyshim.so stubs/serial/ptyshim.c -ldl || exit 1
 
