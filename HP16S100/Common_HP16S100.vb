@@ -483,15 +483,14 @@ fault:
         Com_Hold = True
 
         '发送数据
-uu:
         indexSub = 48
         If startProgressBar <> -1 Then
             ' This is the number of 48-byte frames, at least 1. It is computed once, because later
-            ' frames jump back to URAPG, below this point. Example: 100 bytes give 3 frames.
+            ' frames jump back to ReWriteAll, below this point. Example: 100 bytes give 3 frames.
             RemainderProgressBar = IIf(DataLeng <= indexSub, 1, Math.Ceiling(DataLeng / indexSub))
         End If
 
-URAPG:
+ReWriteAll:
         If USB_Com Then
             If YzCode = 255 Then
                 YzCode = 0
@@ -506,7 +505,7 @@ URAPG:
             Y = DataLeng
         End If
 
-WildRWIN:
+ReWriteHalf:
         Flag = False
 
         If Com_Err Then GoTo fault
@@ -630,7 +629,7 @@ WildRWIN:
         If Flag = False Then
             Trial -= 1
             If Trial > 0 Then
-                GoTo WildRWIN
+                GoTo ReWriteHalf
             Else
                 GoTo fault
             End If
@@ -646,15 +645,13 @@ WildRWIN:
             X = X + indexSub
             DataLeng = DataLeng - indexSub
             Trial = 3
-            GoTo URAPG
+            GoTo ReWriteAll
         End If
 
 fault:
         If Not Flag Then
             ComData_Err = True
-            ComData_Err = True
         Else
-            ComData_Err = False
             ComData_Err = False
         End If
         Com_Hold = False
