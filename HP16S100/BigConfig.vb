@@ -177,7 +177,7 @@ Public Class BigConfig
         ElseIf Addr = Addr_Config_Module And RealTimeData(75) <= 16 Then
             iLength = 20
         End If
-        Dim PerValue As Double = CDbl(AvgBar) / CDbl(iLength)
+        Dim PerValue As Double = AvgBar / iLength
         For i As Short = 0 To iLength - 1
             ' IndataValue is the value to send and ModValue the one last read; entries where they
             ' are equal are skipped.

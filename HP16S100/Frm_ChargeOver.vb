@@ -50,8 +50,8 @@ Public Class Frm_ChargeOver
             EditConfig_12.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(13).IndataValue
 
             ' Only a stored value of exactly 1 checks the box. Any other value reads as disabled.
-            Me.CheckBox1.Checked = CBool(IIf(Define_HP16S100.BigConfig_Protect.ConfigList(0).IndataValue = 1, True, False))
-            Me.CheckBox2.Checked = CBool(IIf(Define_HP16S100.BigConfig_Protect.ConfigList(7).IndataValue = 1, True, False))
+            Me.CheckBox1.Checked = IIf(Define_HP16S100.BigConfig_Protect.ConfigList(0).IndataValue = 1, True, False)
+            Me.CheckBox2.Checked = IIf(Define_HP16S100.BigConfig_Protect.ConfigList(7).IndataValue = 1, True, False)
 
             ' Set directly because CheckedChanged does not fire when Checked keeps its value, for
             ' example False on load with a stored 0. Panel3 and Panel5 hold only the alarm

@@ -58,14 +58,14 @@ Public Class Frm_DisChargeOver
     Private Sub WriteValue()
         '=========================控件数值转换为内部参数=============================
         '电压
-        Define_HP16S100.BigConfig_Protect.ConfigList(15).IndataValue = CType(Me.EditConfig_1.CValue, UShort)
-        Define_HP16S100.BigConfig_Protect.ConfigList(16).IndataValue = CType(Me.EditConfig_2.CValue, UShort)
-        Define_HP16S100.BigConfig_Protect.ConfigList(17).IndataValue = CType(Me.EditConfig_3.CValue, UShort)
-        Define_HP16S100.BigConfig_Protect.ConfigList(18).IndataValue = CType(Me.EditConfig_4.CValue, UShort)
-        Define_HP16S100.BigConfig_Protect.ConfigList(20).IndataValue = CType(Me.EditConfig_7.CValue, UShort)
-        Define_HP16S100.BigConfig_Protect.ConfigList(21).IndataValue = CType(Me.EditConfig_8.CValue, UShort)
-        Define_HP16S100.BigConfig_Protect.ConfigList(22).IndataValue = CType(Me.EditConfig_9.CValue, UShort)
-        Define_HP16S100.BigConfig_Protect.ConfigList(23).IndataValue = CType(Me.EditConfig_10.CValue, UShort)
+        Define_HP16S100.BigConfig_Protect.ConfigList(15).IndataValue = Me.EditConfig_1.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(16).IndataValue = Me.EditConfig_2.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(17).IndataValue = Me.EditConfig_3.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(18).IndataValue = Me.EditConfig_4.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(20).IndataValue = Me.EditConfig_7.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(21).IndataValue = Me.EditConfig_8.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(22).IndataValue = Me.EditConfig_9.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(23).IndataValue = Me.EditConfig_10.CValue
         ' Stored as 1 or 0 to match the test in ReadValue.
         Define_HP16S100.BigConfig_Protect.ConfigList(14).IndataValue = IIf(Me.CheckBox1.Checked = True, 1, 0)
         Define_HP16S100.BigConfig_Protect.ConfigList(19).IndataValue = IIf(Me.CheckBox2.Checked = True, 1, 0)

@@ -3,10 +3,10 @@ Imports NorleNix
 Public Class Frm_Module
   Private Const charSet As String = "0123456789" '密码只能输入数字
   Private isOpen1 As Boolean = False
-  Dim Mod_1_Str_CN As Object = "模式1:充电加热,结合充电低温保护状态和电芯温度开启和关闭加热"
-  Dim Mod_1_Str_EN As Object = "Mode 1: For heating during charging, it will start and stop based on the low temperature protection status and temperature of battery cell."
-  Dim Mod_2_Str_CN As Object = "模式2:对于充电加热,结合充电低温保护状态开启和关闭加热;对于放电加热,结合电芯温度和电芯电压开启和关闭加热"
-  Dim Mod_2_Str_EN As Object = "Mode 2: For heating during charging, it will start and stop based on the low temperature protection status. For heating during discharging, it will start and stop based on the temperature and voltage of battery cell."
+  Dim Mod_1_Str_CN As String = "模式1:充电加热,结合充电低温保护状态和电芯温度开启和关闭加热"
+  Dim Mod_1_Str_EN As String = "Mode 1: For heating during charging, it will start and stop based on the low temperature protection status and temperature of battery cell."
+  Dim Mod_2_Str_CN As String = "模式2:对于充电加热,结合充电低温保护状态开启和关闭加热;对于放电加热,结合电芯温度和电芯电压开启和关闭加热"
+  Dim Mod_2_Str_EN As String = "Mode 2: For heating during charging, it will start and stop based on the low temperature protection status. For heating during discharging, it will start and stop based on the temperature and voltage of battery cell."
 
 
   Public frm_Tip As New Frm_Remark

@@ -36,15 +36,15 @@ Public Class Frm_Tempture
             ' Values are read through Cint16 and written back through Cuint16. Keep the two paired
             ' for each entry, so that a value such as -20 ℃ (the editors allow -40 to 120) comes
             ' back unchanged after a save and reload.
-            EditConfig_1.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(38).IndataValue))
-            EditConfig_2.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(39).IndataValue))
-            EditConfig_3.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(40).IndataValue))
-            EditConfig_4.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(42).IndataValue))
-            EditConfig_5.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(43).IndataValue))
-            EditConfig_6.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(44).IndataValue))
-            EditConfig_7.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(46).IndataValue))
-            EditConfig_8.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(47).IndataValue))
-            EditConfig_9.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(48).IndataValue))
+            EditConfig_1.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(38).IndataValue)
+            EditConfig_2.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(39).IndataValue)
+            EditConfig_3.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(40).IndataValue)
+            EditConfig_4.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(42).IndataValue)
+            EditConfig_5.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(43).IndataValue)
+            EditConfig_6.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(44).IndataValue)
+            EditConfig_7.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(46).IndataValue)
+            EditConfig_8.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(47).IndataValue)
+            EditConfig_9.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(48).IndataValue)
 
             ' Only a stored 1 checks the box; any other value leaves it unchecked.
             CheckBox1.Checked = IIf(BigConfig_Protect.ConfigList(37).IndataValue = 1, True, False)
@@ -54,22 +54,22 @@ Public Class Frm_Tempture
             ' From here the editor numbers run backwards against the indices: EditConfig_12 is the
             ' alarm (50), EditConfig_11 is protect (51) and EditConfig_10 is release (52). The
             ' 13-15, 16-18 and 19-21 sets follow the same pattern.
-            EditConfig_12.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(50).IndataValue))
-            EditConfig_11.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(51).IndataValue))
-            EditConfig_10.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(52).IndataValue))
-            EditConfig_15.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(54).IndataValue))
-            EditConfig_14.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(55).IndataValue))
-            EditConfig_13.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(56).IndataValue))
+            EditConfig_12.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(50).IndataValue)
+            EditConfig_11.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(51).IndataValue)
+            EditConfig_10.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(52).IndataValue)
+            EditConfig_15.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(54).IndataValue)
+            EditConfig_14.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(55).IndataValue)
+            EditConfig_13.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(56).IndataValue)
 
             CheckBox4.Checked = IIf(BigConfig_Protect.ConfigList(49).IndataValue = 1, True, False)
             CheckBox5.Checked = IIf(BigConfig_Protect.ConfigList(53).IndataValue = 1, True, False)
 
-            EditConfig_18.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(58).IndataValue))
-            EditConfig_17.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(59).IndataValue))
-            EditConfig_16.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(60).IndataValue))
-            EditConfig_21.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(62).IndataValue))
-            EditConfig_20.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(63).IndataValue))
-            EditConfig_19.CValue = CLng(NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(64).IndataValue))
+            EditConfig_18.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(58).IndataValue)
+            EditConfig_17.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(59).IndataValue)
+            EditConfig_16.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(60).IndataValue)
+            EditConfig_21.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(62).IndataValue)
+            EditConfig_20.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(63).IndataValue)
+            EditConfig_19.CValue = NorleNix.Common.Cint16(BigConfig_Protect.ConfigList(64).IndataValue)
 
             CheckBox6.Checked = IIf(BigConfig_Protect.ConfigList(57).IndataValue = 1, True, False)
             CheckBox7.Checked = IIf(BigConfig_Protect.ConfigList(61).IndataValue = 1, True, False)

@@ -224,19 +224,19 @@ Module WorkMain_HP16S100
                         ' RemoteControl is 1-based, so command 1 is sent to address 0. The value
                         ' written depends on RemoteContorlFlag: 0 sends 0, 10 sends &HAA55,
                         ' anything else sends &HFF00.
-                        If Not ReadWriteData(ModAddr, 5, CInt(0 + ComCmd.RemoteControl) - 1, 0, 0) Then
+                        If Not ReadWriteData(ModAddr, 5, ComCmd.RemoteControl - 1, 0, 0) Then
                             workNum = 0
                             Exit Select
                         End If
                         '关机
                     ElseIf RemoteContorlFlag = 10 Then
-                        If Not ReadWriteData(ModAddr, 5, CInt(0 + ComCmd.RemoteControl) - 1, &HAA55, 0) Then
+                        If Not ReadWriteData(ModAddr, 5, ComCmd.RemoteControl - 1, &HAA55, 0) Then
                             workNum = 0
                             Exit Select
                         End If
                         '复位
                     Else
-                        If Not ReadWriteData(ModAddr, 5, CInt(0 + ComCmd.RemoteControl) - 1, &HFF00, 0) Then
+                        If Not ReadWriteData(ModAddr, 5, ComCmd.RemoteControl - 1, &HFF00, 0) Then
                             workNum = 0
                             Exit Select
                         End If
@@ -725,10 +725,9 @@ Module WorkMain_HP16S100
                             ComCmd.ReadyUpDate = False
                             Exit Sub
                         Else
-                            Dim readval = InData(39)
                             ' If the device still reports 21845 after the update, it is still in
                             ' boot mode and the update is run again on the next call.
-                            If readval = 21845 Then
+                            If InData(39) = 21845 Then
                                 Raise_Ev_SetBarValue(10)
                                 workNum = 11
                                 ComCmd.ReadyUpDate = True

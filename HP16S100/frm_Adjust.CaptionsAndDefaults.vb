@@ -48,10 +48,8 @@ Partial Public Class frm_Adjust
     ''' changes.
     ''' </summary>
     Private Sub Linguister()
-        Dim i As Integer
-        i = Language
-        ' Select Case stops at the first match, so CHN must stay ahead of the broader Is <> test.
-        Select Case i
+        ' Select Case stops at the first match, so 简体中文 must stay ahead of the broader Is <> test.
+        Select Case Language
             Case _Language.简体中文
                 Me.GroupBox1.Text = "数据校准"
                 Me.GroupBox2.Text = "电压"
@@ -104,8 +102,8 @@ Partial Public Class frm_Adjust
                 Me.Label20.Text = "硬件版本"
                 Me.Button33.Text = "设置"
 
-            ' Every language other than CHN and Other gets the English captions. For Other, no
-            ' case matches and the captions keep their current text.
+            ' Every language other than 简体中文 and 繁体中文 gets the English captions. For 繁体中文,
+            ' no case matches and the captions keep their current text.
             Case Is <> _Language.繁体中文
                 Me.GroupBox1.Text = "Adjust"
                 Me.GroupBox2.Text = "Volt"

@@ -126,13 +126,10 @@ Public Class Frm_DataAnalysis
             FilePath = FreeFile()
             ' Output mode replaces any existing file.
             FileOpen(FilePath, Filename, OpenMode.Output)
-            Dim myDataSize As Integer
             Dim CellContent As String
             ' Each field, including the last, gets a trailing comma, and values are written
             ' without quoting.
             For i = 0 To DataGridView1.Columns.Count - 1
-                CellContent = DataGridView1.Columns(i).HeaderText '得到单元格中内容 
-                myDataSize = System.Text.Encoding.Default.GetBytes(CellContent).Length '求出字节长度
                 Print(FilePath, DataGridView1.Columns(i).HeaderText + ",")
             Next
             Print(FilePath, vbCrLf)
@@ -146,7 +143,6 @@ Public Class Frm_DataAnalysis
                     Catch ex As Exception
                         CellContent = ""
                     End Try
-                    myDataSize = System.Text.Encoding.Default.GetBytes(CellContent).Length '求出字节长度
                     Print(FilePath, CellContent + ",")
                 Next
                 Print(FilePath, vbCrLf)

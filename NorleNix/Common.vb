@@ -64,7 +64,7 @@ Public Class Common
     End Enum
 
     '模块信息地址
-    Public Const Addr_ModuleInfo As UInt32 = CUInt(9900)
+    Public Const Addr_ModuleInfo As UInt32 = 9900
 
    
     ''' <summary>
