@@ -665,9 +665,9 @@ fault:
         If Index > Str_C.Length - 1 Then
             Return "******"
         Else
-            If Language = 0 Then
+            If Language = _Language.简体中文 Then
                 Return Str_C(Index)
-            ElseIf Language = 2 Then
+            ElseIf Language = _Language.繁体中文 Then
                 Return Str_TW(Index)
             Else
                 Return Str_E(Index)
@@ -792,13 +792,13 @@ fault:
     End Function
 
     ''' <summary>
-    ''' Reads register 10000 (the valid record count, then the total count). It then fetches each
+    ''' Reads register EventAddr (the valid record count, then the total count). It then fetches each
     ''' record with function 20 and stores the formatted fields in EventRecord. It returns True on
     ''' completion or user cancel and False on a failed read.
     ''' </summary>
     Public Function ReadEventlog() As Boolean
         Dim Flag As Boolean = False
-        If Not ReadWriteData(ModAddr, 3, 10000, 2) Then
+        If Not ReadWriteData(ModAddr, 3, EventAddr, 2) Then
             Flag = False
         Else
             Dim EventValid, EventTotalNum As Int16
@@ -838,7 +838,7 @@ fault:
                         EventRecord(i - 1).EventSecond = Right(Format(InData(3) >> 8, "00"), 2)
 
                         Dim windStr As String = ""
-                        If Language = 0 Then
+                        If Language = _Language.简体中文 Then
                             For indexSusb = 0 To 13
                                 ' InData(4) holds the warning bits, InData(6) the protection bits
                                 ' and InData(8) the fault bits. InData(5) and InData(7) are not
@@ -864,7 +864,7 @@ fault:
                                 End If
                             Next
                             EventRecord(i - 1).EventFault1 = IIf(windStr.Length > 0, windStr, "无")
-                        ElseIf Language = 2 Then
+                        ElseIf Language = _Language.繁体中文 Then
                         Else
                             For indexSusb = 0 To 13
                                 If BitDataN(InData(4), indexSusb) Then
@@ -1153,11 +1153,11 @@ fault:
     End Function
 
     ''' <summary>
-    ''' Writes 0 to register 10000 with function 6 at address 0; over USB the address is replaced by
+    ''' Writes 0 to register EventAddr with function 6 at address 0; over USB the address is replaced by
     ''' the counter. Clear_Event is raised only after a valid reply.
     ''' </summary>
     Public Function ClearEvent() As Boolean
-        If Not ReadWriteData(&H0, 6, 10000, 0, 0) Then Return False
+        If Not ReadWriteData(&H0, 6, EventAddr, 0, 0) Then Return False
         RaiseEvent Clear_Event()
         Return True
     End Function

@@ -72,7 +72,7 @@ Public Class Frm_Communication
 
     Private Sub Linguister()
         ComboBox3.Items.Clear()
-        If Language = 0 Then
+        If Language = _Language.简体中文 Then
             GroupBox1.Text = "通讯方式"
             RadioButton1.Text = "串口"
             Label5.Text = "模块地址"
@@ -85,7 +85,7 @@ Public Class Frm_Communication
             Label6.Text = "设备路径"
             Button1.Text = "连接"
             Button2.Text = "断开"
-        ElseIf Language = 2 Then
+        ElseIf Language = _Language.繁体中文 Then
             GroupBox1.Text = "通訊方式"
             RadioButton1.Text = "串口"
             Label5.Text = "模組地址"

@@ -53,7 +53,7 @@ Public Class Frm_DateTime
     End Sub
 
     Private Function WeekStr(ByVal Index As Integer) As String
-        If Language = 0 Or Language = 2 Then
+        If Language = _Language.简体中文 Or Language = _Language.繁体中文 Then
             Return New String() {"星期日", "星期一", "星期二", "星期三", "星期四", "星期五", "星期六"}(Index)
         Else
             Return New String() {"Sunday", "Monday", "Tuesday", "Wednesday", "Thursday", "Friday", "Saturday"}(Index)
@@ -61,7 +61,7 @@ Public Class Frm_DateTime
     End Function
 
     Private Sub Linguister()
-        If Language = 0 Then
+        If Language = _Language.简体中文 Then
             GroupBox1.Text = "模块时钟"
             Label1.Text = "日期"
             Label3.Text = "星期"
@@ -76,7 +76,7 @@ Public Class Frm_DateTime
             Label17.Text = "日放电电能"
             Label19.Text = "累计充电电能"
             Label21.Text = "累计放电电能"
-        ElseIf Language = 2 Then
+        ElseIf Language = _Language.繁体中文 Then
             GroupBox1.Text = "模組時鐘"
             Label1.Text = "日期"
             Label3.Text = "星期"

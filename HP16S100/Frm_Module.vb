@@ -227,7 +227,7 @@ Public Class Frm_Module
     JZDataBuf(0) = ComboBox1.SelectedIndex
     ' The offsets +1, +2 and +3 from Addr_Config_Module are used by the baud rate, stop bit and
     ' parity buttons.
-    Common.ComCmd.WriteJZData = Mod_Enum_HP16S100.Addr_Config_Module + 1
+    Common.ComCmd.WriteJZData = Mod_Enum_HP16S100.Addr_Config_Module + Config_Module.RS485_1通信波特率
 
 
   End Sub
@@ -240,7 +240,7 @@ Public Class Frm_Module
 
     ReDim JZDataBuf(0)
     JZDataBuf(0) = ComboBox2.SelectedIndex
-    Common.ComCmd.WriteJZData = Mod_Enum_HP16S100.Addr_Config_Module + 2
+    Common.ComCmd.WriteJZData = Mod_Enum_HP16S100.Addr_Config_Module + Config_Module.RS485_1通信停止位
 
   End Sub
 
@@ -251,7 +251,7 @@ Public Class Frm_Module
 
     ReDim JZDataBuf(0)
     JZDataBuf(0) = ComboBox3.SelectedIndex
-    Common.ComCmd.WriteJZData = Mod_Enum_HP16S100.Addr_Config_Module + 3
+    Common.ComCmd.WriteJZData = Mod_Enum_HP16S100.Addr_Config_Module + Config_Module.RS485_1奇偶校验位
 
   End Sub
 

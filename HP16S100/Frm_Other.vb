@@ -44,13 +44,13 @@ Public Class Frm_Other
     End Sub
 
     Private Sub Linguister()
-        If Language = 0 Then
+        If Language = _Language.简体中文 Then
             GroupBox1.Text = "短路保护"
             EditConfig_1.CName = "短路保护延时"
 
             GroupBox3.Text = "低电量告警"
             EditConfig_2.CName = "低电量告警"
-        ElseIf Language = 2 Then
+        ElseIf Language = _Language.繁体中文 Then
 
         Else
             GroupBox1.Text = "SCP Protect"

@@ -307,15 +307,15 @@ Module WorkMain_HP16S100
                 If Not ComCmd.WConfig Then
                     Exit Select
                 Else
-                    ' A result of 0 is a failure with a message, and 2 is a silent abort. Exit Sub
+                    ' 通讯失败 is a failure with a message, and 密码错误 is a silent abort. Exit Sub
                     ' keeps workNum at 6, so the next call carries on with Case 7.
                     Select Case ReadModulePassword()
-                        Case 0
+                        Case ReadPWResult.通讯失败
                             ComCmd.WConfig = False
                             MsgBox(Info(info_Text.写入数据失败), vbInformation,
                                    Info(info_Text.提示))
                             Exit Sub
-                        Case 2
+                        Case ReadPWResult.密码错误
                             ComCmd.WConfig = False
                             ProgressBar.Visible = False
                             Exit Sub
@@ -474,7 +474,7 @@ Module WorkMain_HP16S100
                     Exit Select
                 Else
                     Select Case ReadModulePassword()
-                        Case 0
+                        Case ReadPWResult.通讯失败
                             ComCmd.ClrEventLog = False
                             MsgBox(
                                 Info(
@@ -483,7 +483,7 @@ Module WorkMain_HP16S100
                                 Info(
                                     info_Text.提示))
                             Exit Sub
-                        Case 2
+                        Case ReadPWResult.密码错误
                             ComCmd.ClrEventLog = False
                             ProgressBar.Visible = False
                             Exit Sub
@@ -512,12 +512,12 @@ Module WorkMain_HP16S100
                     Exit Select
                 Else
                     Select Case ReadModulePassword()
-                        Case 0
+                        Case ReadPWResult.通讯失败
                             ComCmd.WriteJZData = 0
                             MsgBox(Info(info_Text.写入数据失败), vbInformation,
                                    Info(info_Text.提示))
                             Exit Sub
-                        Case 2
+                        Case ReadPWResult.密码错误
                             ComCmd.WriteJZData = 0
                             ProgressBar.Visible = False
                             Exit Sub

@@ -211,7 +211,7 @@ Partial Public Class frm_Adjust
         JZDataBuf(2) = 0
         ' The address is assigned only after the buffer is filled, because a nonzero WriteJZData
         ' is what marks the write as pending.
-        ComCmd.WriteJZData = Mod_Enum_HP16S100.CompanyJZAddr + 15
+        ComCmd.WriteJZData = Mod_Enum_HP16S100.CompanyJZAddr + Mod_Enum_HP16S100.CompanyJZ.NTC温度传感器5上拉电阻校准
         Me.Err.Clear()
 
     End Sub
