@@ -97,11 +97,11 @@ Public Class BigConfig
         If limitLength > 0 And limitLength <= Me.ConfigList.Count Then
             iLength = limitLength
         End If
-        ' For the config module, RealTimeData(75) sets the length and overrides limitLength: up to
+        ' For the config module, RealTimeData(JianKong.控制器软件版本) sets the length and overrides limitLength: up to
         ' 12 gives 18, 13 to 16 gives 20.
-        If Me._Addr = Addr_Config_Module And RealTimeData(75) <= 12 Then
+        If Me._Addr = Addr_Config_Module And RealTimeData(JianKong.控制器软件版本) <= 12 Then
             iLength = 18
-        ElseIf Me._Addr = Addr_Config_Module And RealTimeData(75) <= 16 Then
+        ElseIf Me._Addr = Addr_Config_Module And RealTimeData(JianKong.控制器软件版本) <= 16 Then
             iLength = 20
         End If
 
@@ -141,9 +141,9 @@ Public Class BigConfig
             iLength = limitLength
         End If
 
-        If Me._Addr = Addr_Config_Module And RealTimeData(75) <= 12 Then
+        If Me._Addr = Addr_Config_Module And RealTimeData(JianKong.控制器软件版本) <= 12 Then
             iLength = 18
-        ElseIf Me._Addr = Addr_Config_Module And RealTimeData(75) <= 16 Then
+        ElseIf Me._Addr = Addr_Config_Module And RealTimeData(JianKong.控制器软件版本) <= 16 Then
             iLength = 20
         End If
         '一笔读回
@@ -172,9 +172,9 @@ Public Class BigConfig
         If limitLength > 0 And limitLength <= Me.ConfigList.Count Then
             iLength = limitLength
         End If
-        If Addr = Addr_Config_Module And RealTimeData(75) <= 12 Then
+        If Addr = Addr_Config_Module And RealTimeData(JianKong.控制器软件版本) <= 12 Then
             iLength = 18
-        ElseIf Addr = Addr_Config_Module And RealTimeData(75) <= 16 Then
+        ElseIf Addr = Addr_Config_Module And RealTimeData(JianKong.控制器软件版本) <= 16 Then
             iLength = 20
         End If
         Dim PerValue As Double = AvgBar / iLength

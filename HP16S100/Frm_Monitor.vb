@@ -90,27 +90,27 @@ Public Class Frm_Monitor
         v(0) = GetNames(1, 14, UseStr.单体过压_告警)
         v(1) = GetNames(4, 16, UseStr.单体过压_保护)
         v(2) = GetNames(7, 8, UseStr.充电MOS故障)
-        v(3) = Format(RealTimeData(1) / 100, "0.00") + "V"
-        v(4) = Format(NorleNix.Common.Cint16(RealTimeData(0)) / 100, "0.00") + "A"
-        v(5) = Format(RealTimeData(5) / 10, "0.0") + "%"
-        v(6) = Format(RealTimeData(6) / 10, "0.0") + "%"
-        v(7) = Format(RealTimeData(2) / 100, "0.00") + "Ah"
-        v(8) = Format(RealTimeData(3) / 100, "0.00") + "Ah"
-        v(9) = CStr(RealTimeData(4))
-        v(10) = CStr(RealTimeData(24)) + "mV"
-        v(11) = CStr(RealTimeData(25)) + "mV"
-        v(12) = CStr(RealTimeData(28))
-        v(13) = CStr(RealTimeData(29))
-        v(14) = NorleNix.Common.GetMonitorValue(RealTimeData(30), 1) + "℃"
-        v(15) = NorleNix.Common.GetMonitorValue(RealTimeData(31), 1) + "℃"
-        v(16) = CStr(RealTimeData(34))
-        v(17) = CStr(RealTimeData(35))
+        v(3) = Format(RealTimeData(JianKong.电池模块总压) / 100, "0.00") + "V"
+        v(4) = Format(NorleNix.Common.Cint16(RealTimeData(JianKong.电池模块电流)) / 100, "0.00") + "A"
+        v(5) = Format(RealTimeData(JianKong.电池模块SOC) / 10, "0.0") + "%"
+        v(6) = Format(RealTimeData(JianKong.电池SOH) / 10, "0.0") + "%"
+        v(7) = Format(RealTimeData(JianKong.剩余容量Ah) / 100, "0.00") + "Ah"
+        v(8) = Format(RealTimeData(JianKong.总容量) / 100, "0.00") + "Ah"
+        v(9) = CStr(RealTimeData(JianKong.循环次数))
+        v(10) = CStr(RealTimeData(JianKong.单体最高电压mV)) + "mV"
+        v(11) = CStr(RealTimeData(JianKong.单体最低电压mV)) + "mV"
+        v(12) = CStr(RealTimeData(JianKong.单体最高电压电池编号))
+        v(13) = CStr(RealTimeData(JianKong.单体最低电压电池编号))
+        v(14) = NorleNix.Common.GetMonitorValue(RealTimeData(JianKong.电芯最高温度), 1) + "℃"
+        v(15) = NorleNix.Common.GetMonitorValue(RealTimeData(JianKong.电芯最低温度), 1) + "℃"
+        v(16) = CStr(RealTimeData(JianKong.最高温度温度传感器编号))
+        v(17) = CStr(RealTimeData(JianKong.最低温度温度传感器编号))
         ' Cells 1-16 are words 36-51; temperatures 1-4, MOS and environment are words 52-57.
         For i As Integer = 0 To 15
-            v(18 + i) = CStr(RealTimeData(36 + i)) + "mV"
+            v(18 + i) = CStr(RealTimeData(JianKong.单体电压1 + i)) + "mV"
         Next
         For i As Integer = 0 To 5
-            v(34 + i) = NorleNix.Common.GetMonitorValue(RealTimeData(52 + i), 1) + "℃"
+            v(34 + i) = NorleNix.Common.GetMonitorValue(RealTimeData(JianKong.电芯温度1 + i), 1) + "℃"
         Next
         Return v
     End Function

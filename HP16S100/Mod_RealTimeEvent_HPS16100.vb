@@ -279,49 +279,49 @@ Module Mod_RealTimeEvent_HPS16100
 
         ' The raw value is in hundredths, for example 5234 gives "52.34V". Current and capacities
         ' are scaled the same way.
-        rev.EventVolt = Format((RealTimeData(1) / 100), "0.00") + "V"
+        rev.EventVolt = Format((RealTimeData(JianKong.电池模块总压) / 100), "0.00") + "V"
         ' Only the current passes through NorleNix.Common.Cint16 before scaling.
-        rev.EventCurrent = Format((NorleNix.Common.Cint16(RealTimeData(0)) / 100), "0.00") + "A"
+        rev.EventCurrent = Format((NorleNix.Common.Cint16(RealTimeData(JianKong.电池模块电流)) / 100), "0.00") + "A"
         ' SOC and SOH are in tenths, for example 955 gives "95.5%".
-        rev.EventSOC = Format((RealTimeData(5) / 10), "0.0") + "%"
-        rev.EventSOH = Format((RealTimeData(6) / 10), "0.0") + "%"
+        rev.EventSOC = Format((RealTimeData(JianKong.电池模块SOC) / 10), "0.0") + "%"
+        rev.EventSOH = Format((RealTimeData(JianKong.电池SOH) / 10), "0.0") + "%"
 
 
-        rev.EventLeft = Format((RealTimeData(2) / 100), "0.00") + "Ah"
-        rev.EventTotal = Format((RealTimeData(3) / 100), "0.00") + "Ah"
-        rev.EventLoop = CStr(RealTimeData(4))
-        rev.EventMaxV = CStr(RealTimeData(24)) + "mV"
-        rev.EventMinV = CStr(RealTimeData(25)) + "mV"
-        rev.EventMaxNum = CStr(RealTimeData(28))
-        rev.EventMinNum = CStr(RealTimeData(29))
-        rev.EventMaxT = NorleNix.Common.GetMonitorValue(RealTimeData(30), 1) + "℃"
-        rev.EventMinT = NorleNix.Common.GetMonitorValue(RealTimeData(31), 1) + "℃"
-        rev.EventMaxTNum = CStr(RealTimeData(34))
-        rev.EventMinTNum = CStr(RealTimeData(35))
+        rev.EventLeft = Format((RealTimeData(JianKong.剩余容量Ah) / 100), "0.00") + "Ah"
+        rev.EventTotal = Format((RealTimeData(JianKong.总容量) / 100), "0.00") + "Ah"
+        rev.EventLoop = CStr(RealTimeData(JianKong.循环次数))
+        rev.EventMaxV = CStr(RealTimeData(JianKong.单体最高电压mV)) + "mV"
+        rev.EventMinV = CStr(RealTimeData(JianKong.单体最低电压mV)) + "mV"
+        rev.EventMaxNum = CStr(RealTimeData(JianKong.单体最高电压电池编号))
+        rev.EventMinNum = CStr(RealTimeData(JianKong.单体最低电压电池编号))
+        rev.EventMaxT = NorleNix.Common.GetMonitorValue(RealTimeData(JianKong.电芯最高温度), 1) + "℃"
+        rev.EventMinT = NorleNix.Common.GetMonitorValue(RealTimeData(JianKong.电芯最低温度), 1) + "℃"
+        rev.EventMaxTNum = CStr(RealTimeData(JianKong.最高温度温度传感器编号))
+        rev.EventMinTNum = CStr(RealTimeData(JianKong.最低温度温度传感器编号))
 
-        rev.EventV1 = CStr(RealTimeData(36)) + "mV"
-        rev.EventV2 = CStr(RealTimeData(37)) + "mV"
-        rev.EventV3 = CStr(RealTimeData(38)) + "mV"
-        rev.EventV4 = CStr(RealTimeData(39)) + "mV"
-        rev.EventV5 = CStr(RealTimeData(40)) + "mV"
-        rev.EventV6 = CStr(RealTimeData(41)) + "mV"
-        rev.EventV7 = CStr(RealTimeData(42)) + "mV"
-        rev.EventV8 = CStr(RealTimeData(43)) + "mV"
-        rev.EventV9 = CStr(RealTimeData(44)) + "mV"
-        rev.EventV10 = CStr(RealTimeData(45)) + "mV"
-        rev.EventV11 = CStr(RealTimeData(46)) + "mV"
-        rev.EventV12 = CStr(RealTimeData(47)) + "mV"
-        rev.EventV13 = CStr(RealTimeData(48)) + "mV"
-        rev.EventV14 = CStr(RealTimeData(49)) + "mV"
-        rev.EventV15 = CStr(RealTimeData(50)) + "mV"
-        rev.EventV16 = CStr(RealTimeData(51)) + "mV"
+        rev.EventV1 = CStr(RealTimeData(JianKong.单体电压1)) + "mV"
+        rev.EventV2 = CStr(RealTimeData(JianKong.单体电压2)) + "mV"
+        rev.EventV3 = CStr(RealTimeData(JianKong.单体电压3)) + "mV"
+        rev.EventV4 = CStr(RealTimeData(JianKong.单体电压4)) + "mV"
+        rev.EventV5 = CStr(RealTimeData(JianKong.单体电压5)) + "mV"
+        rev.EventV6 = CStr(RealTimeData(JianKong.单体电压6)) + "mV"
+        rev.EventV7 = CStr(RealTimeData(JianKong.单体电压7)) + "mV"
+        rev.EventV8 = CStr(RealTimeData(JianKong.单体电压8)) + "mV"
+        rev.EventV9 = CStr(RealTimeData(JianKong.单体电压9)) + "mV"
+        rev.EventV10 = CStr(RealTimeData(JianKong.单体电压10)) + "mV"
+        rev.EventV11 = CStr(RealTimeData(JianKong.单体电压11)) + "mV"
+        rev.EventV12 = CStr(RealTimeData(JianKong.单体电压12)) + "mV"
+        rev.EventV13 = CStr(RealTimeData(JianKong.单体电压13)) + "mV"
+        rev.EventV14 = CStr(RealTimeData(JianKong.单体电压14)) + "mV"
+        rev.EventV15 = CStr(RealTimeData(JianKong.单体电压15)) + "mV"
+        rev.EventV16 = CStr(RealTimeData(JianKong.单体电压16)) + "mV"
 
-        rev.EventTemp1 = NorleNix.Common.GetMonitorValue(RealTimeData(52), 1) + "℃"
-        rev.EventTemp2 = NorleNix.Common.GetMonitorValue(RealTimeData(53), 1) + "℃"
-        rev.EventTemp3 = NorleNix.Common.GetMonitorValue(RealTimeData(54), 1) + "℃"
-        rev.EventTemp4 = NorleNix.Common.GetMonitorValue(RealTimeData(55), 1) + "℃"
-        rev.EventMOSTemp = NorleNix.Common.GetMonitorValue(RealTimeData(56), 1) + "℃"
-        rev.EventETemp = NorleNix.Common.GetMonitorValue(RealTimeData(57), 1) + "℃"
+        rev.EventTemp1 = NorleNix.Common.GetMonitorValue(RealTimeData(JianKong.电芯温度1), 1) + "℃"
+        rev.EventTemp2 = NorleNix.Common.GetMonitorValue(RealTimeData(JianKong.电芯温度2), 1) + "℃"
+        rev.EventTemp3 = NorleNix.Common.GetMonitorValue(RealTimeData(JianKong.电芯温度3), 1) + "℃"
+        rev.EventTemp4 = NorleNix.Common.GetMonitorValue(RealTimeData(JianKong.电芯温度4), 1) + "℃"
+        rev.EventMOSTemp = NorleNix.Common.GetMonitorValue(RealTimeData(JianKong.MOS温度), 1) + "℃"
+        rev.EventETemp = NorleNix.Common.GetMonitorValue(RealTimeData(JianKong.环境温度), 1) + "℃"
 
         realTimeList.Add(rev)
         If isWriteFile Then

@@ -149,32 +149,32 @@ Partial Public Class frm_Adjust
             Button26.Enabled = True
             Button33.Enabled = True
 
-            ' The battery current is sent in hundredths of an ampere.
-            Label4.Text = Format(RealTimeData(1) / 100, "0.00") '电池电流
-            Label23.Text = Format(CU16toInt32(RealTimeData(13), RealTimeData(12), 0) / 100, "0.00") '充电机输出电流
-            Label10.Text = Format(CU16toInt32(RealTimeData(15), RealTimeData(14), 0) / 100, "0.00") '特定负载电流
+            ' The pack voltage and the two currents are sent in hundredths.
+            Label4.Text = Format(RealTimeData(JianKong.电池模块总压) / 100, "0.00")
+            Label23.Text = Format(CU16toInt32(RealTimeData(JianKong.大量程实时电流H), RealTimeData(JianKong.大量程实时电流L), 0) / 100, "0.00")
+            Label10.Text = Format(CU16toInt32(RealTimeData(JianKong.小量程实时电流H), RealTimeData(JianKong.小量程实时电流L), 0) / 100, "0.00")
             ' Two 16-bit words: high × 65536 + low. All bits set is shown as "++++" instead of a
             ' number.
-            Dim lngResult As Double = RealTimeData(59) * 65536 + RealTimeData(58)
+            Dim lngResult As Double = RealTimeData(JianKong.电芯温度1阻值H) * 65536 + RealTimeData(JianKong.电芯温度1阻值L)
             Label55.Text = IIf(lngResult <> 4294967295, lngResult, "++++") '容量
-            Dim lngResult1 As Double = RealTimeData(61) * 65536 + RealTimeData(60)
+            Dim lngResult1 As Double = RealTimeData(JianKong.电芯温度2阻值H) * 65536 + RealTimeData(JianKong.电芯温度2阻值L)
             Label13.Text = IIf(lngResult1 <> 4294967295, lngResult1, "++++") '辅助电源1电流
-            Dim lngResult2 As Double = RealTimeData(63) * 65536 + RealTimeData(62)
+            Dim lngResult2 As Double = RealTimeData(JianKong.电芯温度3阻值H) * 65536 + RealTimeData(JianKong.电芯温度3阻值L)
             Label17.Text = IIf(lngResult2 <> 4294967295, lngResult2, "++++") '辅助电源2电流
-            Dim lngResult3 As Double = RealTimeData(65) * 65536 + RealTimeData(64)
+            Dim lngResult3 As Double = RealTimeData(JianKong.电芯温度4阻值H) * 65536 + RealTimeData(JianKong.电芯温度4阻值L)
             Label21.Text = IIf(lngResult3 <> 4294967295, lngResult3, "++++") '辅助电源3电流
-            Dim lngResult4 As Double = RealTimeData(67) * 65536 + RealTimeData(66)
+            Dim lngResult4 As Double = RealTimeData(JianKong.MOS温度阻值H) * 65536 + RealTimeData(JianKong.MOS温度阻值L)
             Label25.Text = IIf(lngResult4 <> 4294967295, lngResult4, "++++") '辅助电源4电流
-            Dim lngResult5 As Double = RealTimeData(69) * 65536 + RealTimeData(68)
+            Dim lngResult5 As Double = RealTimeData(JianKong.环境温度阻值H) * 65536 + RealTimeData(JianKong.环境温度阻值L)
             Label28.Text = IIf(lngResult5 <> 4294967295, lngResult5, "++++") '辅助电源5电流
             ' Voltages and temperatures are sent in tenths.
-            Label32.Text = Format(RealTimeData(71) / 10, "0.0") '模块输出电压
-            Label35.Text = Format(RealTimeData(72) / 10, "0.0") '电池电压
-            Label39.Text = Format(RealTimeData(73) / 10, "0.0") '电池温度
+            Label32.Text = Format(RealTimeData(JianKong.AFE温度1) / 10, "0.0")
+            Label35.Text = Format(RealTimeData(JianKong.AFE温度2) / 10, "0.0")
+            Label39.Text = Format(RealTimeData(JianKong.AFE温度3) / 10, "0.0")
             ' The remaining capacity is sent in hundredths of an Ah.
-            Label53.Text = Format(RealTimeData(2) / 100, "0.00") & "Ah" '设置剩余容量值
-            Label6.Text = RealTimeData(4) '设置蓄电池循环
-            Label40.Text = Format(RealTimeData(76) / 10, "0.0") '环境温度
+            Label53.Text = Format(RealTimeData(JianKong.剩余容量Ah) / 100, "0.00") & "Ah" '设置剩余容量值
+            Label6.Text = RealTimeData(JianKong.循环次数) '设置蓄电池循环
+            Label40.Text = Format(RealTimeData(JianKong.控制器硬件版本) / 10, "0.0")
         End If
     End Sub
 
@@ -186,20 +186,20 @@ Partial Public Class frm_Adjust
         ' previous write is still queued, so the click is ignored rather than overwriting
         ' JZDataBuf.
         If ComCmd.WriteJZData <> 0 Then Exit Sub
-        ' A zero current reading would produce a zero factor, so the click does nothing until
-        ' current is flowing.
-        If RealTimeData(1) = 0 Then Exit Sub
+        ' A zero voltage reading would produce a zero factor, so the click does nothing until
+        ' a voltage is read.
+        If RealTimeData(JianKong.电池模块总压) = 0 Then Exit Sub
         ReDim JZDataBuf(0)
         ' A negative reading cannot convert to UInt64, and a zero reference divides by zero.
         ' Either exception lands in the empty Catch, so nothing is written and no message is
         ' shown.
         Try
-            Dim lngCurrent As UInt64 = RealTimeData(1)
-            Dim lngRate As UInt64 = JZSJData(0)
-            ' New factor = reading × current factor ÷ (reference A × 100). For example, reading
-            ' 2500 (25.00 A), factor 24354 and 25 A entered give 2500 × 24354 ÷ 2500 = 24354, so
+            Dim lngVolt As UInt64 = RealTimeData(JianKong.电池模块总压)
+            Dim lngRate As UInt64 = JZSJData(Mod_JZDATAINDEX.IL_AD)
+            ' New factor = reading × current factor ÷ (reference V × 100). For example, reading
+            ' 2500 (25.00 V), factor 24354 and 25 V entered give 2500 × 24354 ÷ 2500 = 24354, so
             ' the factor is unchanged.
-            Dim lngResult As UInt64 = lngCurrent * lngRate / (NumericUpDown1.Value * 100)
+            Dim lngResult As UInt64 = lngVolt * lngRate / (NumericUpDown1.Value * 100)
             JZDataBuf(0) = lngResult
             ' The accepted range brackets 24354, the value the cancel button writes. Results
             ' outside it are refused with a message.
@@ -236,12 +236,12 @@ Partial Public Class frm_Adjust
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         If ComCmd.WriteJZData <> 0 Then Exit Sub
         ' The reading is the divisor below, so a zero reading exits before dividing.
-        If CInt(CU16toInt32(RealTimeData(13), RealTimeData(12), 0)) = 0 Then Exit Sub
+        If CInt(CU16toInt32(RealTimeData(JianKong.大量程实时电流H), RealTimeData(JianKong.大量程实时电流L), 0)) = 0 Then Exit Sub
         ReDim JZDataBuf(0)
         ' The factor is scaled so that 1000 means no correction: reference × 100 × current factor
         ' ÷ |reading|. For example, 10 A entered, reading 1000 and factor 1000 give 1000. Abs
         ' keeps a reversed current from flipping the factor's sign.
-        JZDataBuf(0) = NumericUpDown7.Value * 100 * JZSJData(2) / Math.Abs(CInt(CU16toInt32(RealTimeData(13), RealTimeData(12), 0)))
+        JZDataBuf(0) = NumericUpDown7.Value * 100 * JZSJData(Mod_JZDATAINDEX.IL2_AD) / Math.Abs(CInt(CU16toInt32(RealTimeData(JianKong.大量程实时电流H), RealTimeData(JianKong.大量程实时电流L), 0)))
         ' The factor must lie in 700–1300, within ±30 % of the neutral 1000 that the cancel button
         ' writes.
         If JZDataBuf(0) >= 700 And JZDataBuf(0) <= 1300 Then
@@ -273,10 +273,10 @@ Partial Public Class frm_Adjust
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         If ComCmd.WriteJZData <> 0 Then Exit Sub
         ' The reading is the divisor below, so a zero reading exits before dividing.
-        If CInt(CU16toInt32(RealTimeData(15), RealTimeData(14), 0)) = 0 Then Exit Sub
+        If CInt(CU16toInt32(RealTimeData(JianKong.小量程实时电流H), RealTimeData(JianKong.小量程实时电流L), 0)) = 0 Then Exit Sub
         ReDim JZDataBuf(0)
-        ' Same scaling as the charger current, with factor JZSJData(4). 1000 means no correction.
-        JZDataBuf(0) = NumericUpDown4.Value * 100 * JZSJData(4) / Math.Abs(CInt(CU16toInt32(RealTimeData(15), RealTimeData(14), 0)))
+        ' Same scaling as the charger current, with factor JZSJData(Mod_JZDATAINDEX.IL3_AD). 1000 means no correction.
+        JZDataBuf(0) = NumericUpDown4.Value * 100 * JZSJData(Mod_JZDATAINDEX.IL3_AD) / Math.Abs(CInt(CU16toInt32(RealTimeData(JianKong.小量程实时电流H), RealTimeData(JianKong.小量程实时电流L), 0)))
         If JZDataBuf(0) >= 700 And JZDataBuf(0) <= 1300 Then
             ComCmd.WriteJZData = Mod_Enum_HP16S100.CompanyJZAddr + Mod_Enum_HP16S100.Mod_JZDATAINDEX.IL3_AD
             Err.SetError(NumericUpDown4, "")
@@ -299,9 +299,9 @@ Partial Public Class frm_Adjust
         If ComCmd.WriteJZData <> 0 Then Exit Sub
         ' Built step by step in UInt32 so that the high word × 65536 stays unsigned up to
         ' 4294967295.
-        Dim lngResult As UInt32 = RealTimeData(59)
+        Dim lngResult As UInt32 = RealTimeData(JianKong.电芯温度1阻值H)
         lngResult = lngResult * 65536
-        lngResult = lngResult + RealTimeData(58)
+        lngResult = lngResult + RealTimeData(JianKong.电芯温度1阻值L)
         ' 0 or all bits set means there is no usable capacity reading to correct against.
         If lngResult = 0 Or lngResult = 4294967295 Then Exit Sub
         ReDim JZDataBuf(0)
@@ -309,7 +309,7 @@ Partial Public Class frm_Adjust
             ' The offset is measured against the raw value, which is the reading minus the offset
             ' already stored. For example, entered 1000, reading 1050 and stored offset 20 give
             ' 1000 − (1050 − 20) = −30.
-            JZDataBuf(0) = NumericUpDown19.Value - (lngResult - Cint16(JZSJData(7)))
+            JZDataBuf(0) = NumericUpDown19.Value - (lngResult - Cint16(JZSJData(Mod_JZDATAINDEX.RemainCap)))
         Catch ex As Exception
         End Try
 
@@ -326,13 +326,13 @@ Partial Public Class frm_Adjust
     'MOS温度传感器上拉电阻
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         If ComCmd.WriteJZData <> 0 Then Exit Sub
-        Dim lngResult As UInt32 = RealTimeData(67)
+        Dim lngResult As UInt32 = RealTimeData(JianKong.MOS温度阻值H)
         lngResult = lngResult * 65536
-        lngResult = lngResult + RealTimeData(66)
+        lngResult = lngResult + RealTimeData(JianKong.MOS温度阻值L)
         If lngResult = 0 Or lngResult = 4294967295 Then Exit Sub
         ReDim JZDataBuf(0)
         Try
-            JZDataBuf(0) = NumericUpDown9.Value - (lngResult - Cint16(JZSJData(15)))
+            JZDataBuf(0) = NumericUpDown9.Value - (lngResult - Cint16(JZSJData(CompanyJZ.NTC温度传感器5上拉电阻校准)))
         Catch ex As Exception
         End Try
 
@@ -347,13 +347,13 @@ Partial Public Class frm_Adjust
     '环境温度传感器上拉电阻
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         If ComCmd.WriteJZData <> 0 Then Exit Sub
-        Dim lngResult As UInt32 = RealTimeData(69)
+        Dim lngResult As UInt32 = RealTimeData(JianKong.环境温度阻值H)
         lngResult = lngResult * 65536
-        lngResult = lngResult + RealTimeData(68)
+        lngResult = lngResult + RealTimeData(JianKong.环境温度阻值L)
         If lngResult = 0 Or lngResult = 4294967295 Then Exit Sub
         ReDim JZDataBuf(0)
         Try
-            JZDataBuf(0) = NumericUpDown10.Value - (lngResult - Cint16(JZSJData(17)))
+            JZDataBuf(0) = NumericUpDown10.Value - (lngResult - Cint16(JZSJData(CompanyJZ.NTC温度传感器6上拉电阻校准)))
         Catch ex As Exception
         End Try
 
