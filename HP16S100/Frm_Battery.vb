@@ -45,22 +45,22 @@ Public Class Frm_Battery
         Try
             ' Table slots 0 to 13 map to the controls in this order, and WriteValue must keep the
             ' same order. One-decimal fields hold tenths, so 200 shows as 20.0 V.
-            EditConfig_1.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(0).IndataValue
-            EditConfig_2.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(1).IndataValue
-            EditConfig_3.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(2).IndataValue
-            EditConfig_4.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(3).IndataValue
-            EditConfig_5.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(4).IndataValue
-            EditConfig_6.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(5).IndataValue
-            EditConfig_7.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(6).IndataValue
-            EditConfig_8.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(7).IndataValue
-            EditConfig_9.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(8).IndataValue
-            EditConfig_10.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(9).IndataValue
-            EditConfig_11.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(10).IndataValue
-            EditConfig_12.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(11).IndataValue
+            EditConfig_1.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.系统标称容量).IndataValue
+            EditConfig_2.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.系统总容量).IndataValue
+            EditConfig_3.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.额定充电电流).IndataValue
+            EditConfig_4.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.额定放电电流).IndataValue
+            EditConfig_5.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.均衡开启电压).IndataValue
+            EditConfig_6.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.均衡开启压差).IndataValue
+            EditConfig_7.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.单体休眠电压).IndataValue
+            EditConfig_8.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.单体休眠延时).IndataValue
+            EditConfig_9.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.满充电压).IndataValue
+            EditConfig_10.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.满充截止电流).IndataValue
+            EditConfig_11.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.间歇式充电SOC).IndataValue
+            EditConfig_12.CValue = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.充电主动限流值).IndataValue
             ' The stored number is the item index, not the text: 0 means 16 cells and 1 means 15.
             ' Reordering the items changes what saved values mean.
-            ComboBox1.SelectedIndex = Define_HP16S100.BigConfig_Battery.ConfigList(12).IndataValue
-            ComboBox2.SelectedIndex = Define_HP16S100.BigConfig_Battery.ConfigList(13).IndataValue
+            ComboBox1.SelectedIndex = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.电芯个数).IndataValue
+            ComboBox2.SelectedIndex = Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.被动限流值).IndataValue
         Catch ex As Exception
             ' A failing slot stops the rest, and controls already set keep their new values.
             MsgBox(ex.Message & vbCr & "Error:" & Me.Name & ".ReadValue", MsgBoxStyle.Critical)
@@ -68,21 +68,21 @@ Public Class Frm_Battery
     End Sub
 
     Private Sub WriteValue()
-        Define_HP16S100.BigConfig_Battery.ConfigList(0).IndataValue = EditConfig_1.CValue
-        Define_HP16S100.BigConfig_Battery.ConfigList(1).IndataValue = EditConfig_2.CValue
-        Define_HP16S100.BigConfig_Battery.ConfigList(2).IndataValue = EditConfig_3.CValue
-        Define_HP16S100.BigConfig_Battery.ConfigList(3).IndataValue = EditConfig_4.CValue
-        Define_HP16S100.BigConfig_Battery.ConfigList(4).IndataValue = EditConfig_5.CValue
-        Define_HP16S100.BigConfig_Battery.ConfigList(5).IndataValue = EditConfig_6.CValue
-        Define_HP16S100.BigConfig_Battery.ConfigList(6).IndataValue = EditConfig_7.CValue
-        Define_HP16S100.BigConfig_Battery.ConfigList(7).IndataValue = EditConfig_8.CValue
-        Define_HP16S100.BigConfig_Battery.ConfigList(8).IndataValue = EditConfig_9.CValue
-        Define_HP16S100.BigConfig_Battery.ConfigList(9).IndataValue = EditConfig_10.CValue
-        Define_HP16S100.BigConfig_Battery.ConfigList(10).IndataValue = EditConfig_11.CValue
-        Define_HP16S100.BigConfig_Battery.ConfigList(11).IndataValue = EditConfig_12.CValue
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.系统标称容量).IndataValue = EditConfig_1.CValue
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.系统总容量).IndataValue = EditConfig_2.CValue
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.额定充电电流).IndataValue = EditConfig_3.CValue
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.额定放电电流).IndataValue = EditConfig_4.CValue
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.均衡开启电压).IndataValue = EditConfig_5.CValue
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.均衡开启压差).IndataValue = EditConfig_6.CValue
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.单体休眠电压).IndataValue = EditConfig_7.CValue
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.单体休眠延时).IndataValue = EditConfig_8.CValue
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.满充电压).IndataValue = EditConfig_9.CValue
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.满充截止电流).IndataValue = EditConfig_10.CValue
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.间歇式充电SOC).IndataValue = EditConfig_11.CValue
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.充电主动限流值).IndataValue = EditConfig_12.CValue
         ' With nothing selected, this stores -1.
-        Define_HP16S100.BigConfig_Battery.ConfigList(12).IndataValue = ComboBox1.SelectedIndex
-        Define_HP16S100.BigConfig_Battery.ConfigList(13).IndataValue = ComboBox2.SelectedIndex
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.电芯个数).IndataValue = ComboBox1.SelectedIndex
+        Define_HP16S100.BigConfig_Battery.ConfigList(Config_Battery.被动限流值).IndataValue = ComboBox2.SelectedIndex
     End Sub
 
 

@@ -33,25 +33,25 @@ Public Class Frm_ChargeOver
 
     Private Sub ReadValue()
         Try
-            EditConfig_1.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(1).IndataValue
-            EditConfig_2.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(2).IndataValue
-            EditConfig_3.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(3).IndataValue
-            EditConfig_4.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(4).IndataValue
-            EditConfig_5.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(5).IndataValue
-            EditConfig_6.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(6).IndataValue
+            EditConfig_1.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充告警阈值).IndataValue
+            EditConfig_2.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充保护阈值).IndataValue
+            EditConfig_3.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充保护返回电压).IndataValue
+            EditConfig_4.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充保护延时).IndataValue
+            EditConfig_5.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充保护返回SOC).IndataValue
+            EditConfig_6.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充保护返回电流).IndataValue
 
             ' Index 7 holds the pack enable flag, so the pack values start at 8. Pack voltage uses
             ' CNTScale 10, so a stored 200 shows as 20.0 V.
-            EditConfig_7.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(8).IndataValue
-            EditConfig_8.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(9).IndataValue
-            EditConfig_9.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(10).IndataValue
-            EditConfig_10.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(11).IndataValue
-            EditConfig_11.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(12).IndataValue
-            EditConfig_12.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(13).IndataValue
+            EditConfig_7.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充告警).IndataValue
+            EditConfig_8.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充保护).IndataValue
+            EditConfig_9.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充保护恢复).IndataValue
+            EditConfig_10.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充保护延时).IndataValue
+            EditConfig_11.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充保护返回SOC).IndataValue
+            EditConfig_12.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充保护返回电流).IndataValue
 
             ' Only a stored value of exactly 1 checks the box. Any other value reads as disabled.
-            Me.CheckBox1.Checked = IIf(Define_HP16S100.BigConfig_Protect.ConfigList(0).IndataValue = 1, True, False)
-            Me.CheckBox2.Checked = IIf(Define_HP16S100.BigConfig_Protect.ConfigList(7).IndataValue = 1, True, False)
+            Me.CheckBox1.Checked = IIf(Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充告警使能).IndataValue = 1, True, False)
+            Me.CheckBox2.Checked = IIf(Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充告警使能).IndataValue = 1, True, False)
 
             ' Set directly because CheckedChanged does not fire when Checked keeps its value, for
             ' example False on load with a stored 0. Panel3 and Panel5 hold only the alarm
@@ -68,23 +68,23 @@ Public Class Frm_ChargeOver
     ''' are caught here, so they reach the caller.
     ''' </summary>
     Private Sub WriteValue()
-        Define_HP16S100.BigConfig_Protect.ConfigList(1).IndataValue = EditConfig_1.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(2).IndataValue = EditConfig_2.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(3).IndataValue = EditConfig_3.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(4).IndataValue = EditConfig_4.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(5).IndataValue = EditConfig_5.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(6).IndataValue = EditConfig_6.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充告警阈值).IndataValue = EditConfig_1.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充保护阈值).IndataValue = EditConfig_2.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充保护返回电压).IndataValue = EditConfig_3.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充保护延时).IndataValue = EditConfig_4.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充保护返回SOC).IndataValue = EditConfig_5.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充保护返回电流).IndataValue = EditConfig_6.CValue
 
-        Define_HP16S100.BigConfig_Protect.ConfigList(8).IndataValue = EditConfig_7.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(9).IndataValue = EditConfig_8.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(10).IndataValue = EditConfig_9.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(11).IndataValue = EditConfig_10.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(12).IndataValue = EditConfig_11.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(13).IndataValue = EditConfig_12.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充告警).IndataValue = EditConfig_7.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充保护).IndataValue = EditConfig_8.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充保护恢复).IndataValue = EditConfig_9.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充保护延时).IndataValue = EditConfig_10.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充保护返回SOC).IndataValue = EditConfig_11.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充保护返回电流).IndataValue = EditConfig_12.CValue
 
         ' Flags are written as 1 or 0.
-        Define_HP16S100.BigConfig_Protect.ConfigList(0).IndataValue = IIf(CheckBox1.Checked = True, 1, 0)
-        Define_HP16S100.BigConfig_Protect.ConfigList(7).IndataValue = IIf(CheckBox2.Checked = True, 1, 0)
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过充告警使能).IndataValue = IIf(CheckBox1.Checked = True, 1, 0)
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过充告警使能).IndataValue = IIf(CheckBox2.Checked = True, 1, 0)
     End Sub
 
     Private Sub Linguister()

@@ -28,16 +28,16 @@ Public Class Frm_ChargeTemp
         Try
             ' Reads use Cint16 and WriteValue uses Cuint16; keep the two paired for thresholds
             ' below zero.
-            Me.EditConfig_1.CValue = Cint16(BigConfig_Protect.ConfigList(50).IndataValue)
-            Me.EditConfig_2.CValue = Cint16(BigConfig_Protect.ConfigList(51).IndataValue)
-            Me.EditConfig_3.CValue = Cint16(BigConfig_Protect.ConfigList(52).IndataValue)
-            Me.EditConfig_4.CValue = Cint16(BigConfig_Protect.ConfigList(54).IndataValue)
-            Me.EditConfig_5.CValue = Cint16(BigConfig_Protect.ConfigList(55).IndataValue)
-            Me.EditConfig_6.CValue = Cint16(BigConfig_Protect.ConfigList(56).IndataValue)
+            Me.EditConfig_1.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.充电高温告警).IndataValue)
+            Me.EditConfig_2.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.充电高温保护).IndataValue)
+            Me.EditConfig_3.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.充电高温保护恢复).IndataValue)
+            Me.EditConfig_4.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.充电低温告警).IndataValue)
+            Me.EditConfig_5.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.充电低温保护).IndataValue)
+            Me.EditConfig_6.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.充电低温保护恢复).IndataValue)
 
             ' Only a stored value of exactly 1 counts as enabled; WriteValue stores back 1 or 0.
-            Me.CheckBox1.Checked = IIf(BigConfig_Protect.ConfigList(49).IndataValue = 1, True, False)
-            Me.CheckBox2.Checked = IIf(BigConfig_Protect.ConfigList(53).IndataValue = 1, True, False)
+            Me.CheckBox1.Checked = IIf(BigConfig_Protect.ConfigList(Config_Protect.充电高温告警使能).IndataValue = 1, True, False)
+            Me.CheckBox2.Checked = IIf(BigConfig_Protect.ConfigList(Config_Protect.充电低温告警使能).IndataValue = 1, True, False)
 
             ' Set here because assigning Checked its current value raises no CheckedChanged, so
             ' the panels would otherwise keep their old state.
@@ -52,15 +52,15 @@ Public Class Frm_ChargeTemp
     Private Sub WriteValue()
         ' Entries 50-52 hold the high-temperature thresholds and 54-56 the low ones, index for
         ' index as in ReadValue; values in disabled panels are still written.
-        BigConfig_Protect.ConfigList(50).IndataValue = Cuint16(Me.EditConfig_1.CValue)
-        BigConfig_Protect.ConfigList(51).IndataValue = Cuint16(Me.EditConfig_2.CValue)
-        BigConfig_Protect.ConfigList(52).IndataValue = Cuint16(Me.EditConfig_3.CValue)
-        BigConfig_Protect.ConfigList(54).IndataValue = Cuint16(Me.EditConfig_4.CValue)
-        BigConfig_Protect.ConfigList(55).IndataValue = Cuint16(Me.EditConfig_5.CValue)
-        BigConfig_Protect.ConfigList(56).IndataValue = Cuint16(Me.EditConfig_6.CValue)
+        BigConfig_Protect.ConfigList(Config_Protect.充电高温告警).IndataValue = Cuint16(Me.EditConfig_1.CValue)
+        BigConfig_Protect.ConfigList(Config_Protect.充电高温保护).IndataValue = Cuint16(Me.EditConfig_2.CValue)
+        BigConfig_Protect.ConfigList(Config_Protect.充电高温保护恢复).IndataValue = Cuint16(Me.EditConfig_3.CValue)
+        BigConfig_Protect.ConfigList(Config_Protect.充电低温告警).IndataValue = Cuint16(Me.EditConfig_4.CValue)
+        BigConfig_Protect.ConfigList(Config_Protect.充电低温保护).IndataValue = Cuint16(Me.EditConfig_5.CValue)
+        BigConfig_Protect.ConfigList(Config_Protect.充电低温保护恢复).IndataValue = Cuint16(Me.EditConfig_6.CValue)
 
-        BigConfig_Protect.ConfigList(49).IndataValue = IIf(Me.CheckBox1.Checked, 1, 0)
-        BigConfig_Protect.ConfigList(53).IndataValue = IIf(Me.CheckBox2.Checked, 1, 0)
+        BigConfig_Protect.ConfigList(Config_Protect.充电高温告警使能).IndataValue = IIf(Me.CheckBox1.Checked, 1, 0)
+        BigConfig_Protect.ConfigList(Config_Protect.充电低温告警使能).IndataValue = IIf(Me.CheckBox2.Checked, 1, 0)
     End Sub
 
     Private Sub Linguister()

@@ -27,21 +27,21 @@ Public Class Frm_CurrentOver
 #Region "数值设定与读出"
     Private Sub ReadValue()
         Try
-            EditConfig_1.CValue = BigConfig_Protect.ConfigList(25).IndataValue
-            EditConfig_2.CValue = BigConfig_Protect.ConfigList(26).IndataValue
-            EditConfig_3.CValue = BigConfig_Protect.ConfigList(27).IndataValue
-            EditConfig_4.CValue = BigConfig_Protect.ConfigList(28).IndataValue
+            EditConfig_1.CValue = BigConfig_Protect.ConfigList(Config_Protect.充电过流告警).IndataValue
+            EditConfig_2.CValue = BigConfig_Protect.ConfigList(Config_Protect.充电过流保护).IndataValue
+            EditConfig_3.CValue = BigConfig_Protect.ConfigList(Config_Protect.充电过流保护延时).IndataValue
+            EditConfig_4.CValue = BigConfig_Protect.ConfigList(Config_Protect.充电过流返回电流).IndataValue
 
-            EditConfig_5.CValue = BigConfig_Protect.ConfigList(30).IndataValue
-            EditConfig_6.CValue = BigConfig_Protect.ConfigList(31).IndataValue
-            EditConfig_7.CValue = BigConfig_Protect.ConfigList(32).IndataValue
-            EditConfig_8.CValue = BigConfig_Protect.ConfigList(33).IndataValue
-            EditConfig_9.CValue = BigConfig_Protect.ConfigList(34).IndataValue
-            EditConfig_10.CValue = BigConfig_Protect.ConfigList(35).IndataValue
+            EditConfig_5.CValue = BigConfig_Protect.ConfigList(Config_Protect.放电过流告警).IndataValue
+            EditConfig_6.CValue = BigConfig_Protect.ConfigList(Config_Protect.放电过流保护1).IndataValue
+            EditConfig_7.CValue = BigConfig_Protect.ConfigList(Config_Protect.放电过流保护1延时).IndataValue
+            EditConfig_8.CValue = BigConfig_Protect.ConfigList(Config_Protect.放电过流保护2).IndataValue
+            EditConfig_9.CValue = BigConfig_Protect.ConfigList(Config_Protect.放电过流保护2延时).IndataValue
+            EditConfig_10.CValue = BigConfig_Protect.ConfigList(Config_Protect.放电过流返回电流).IndataValue
 
             ' Enable flags are stored as 1/0. Any value other than 1 loads as unchecked.
-            CheckBox1.Checked = IIf(BigConfig_Protect.ConfigList(24).IndataValue = 1, True, False)
-            CheckBox2.Checked = IIf(BigConfig_Protect.ConfigList(29).IndataValue = 1, True, False)
+            CheckBox1.Checked = IIf(BigConfig_Protect.ConfigList(Config_Protect.充电过流告警使能).IndataValue = 1, True, False)
+            CheckBox2.Checked = IIf(BigConfig_Protect.ConfigList(Config_Protect.放电过流告警使能).IndataValue = 1, True, False)
 
             ' Set here as well as in CheckedChanged, because that event does not fire when the
             ' loaded state matches the current one. Each panel holds only the alarm threshold, not
@@ -55,21 +55,21 @@ Public Class Frm_CurrentOver
         End Try
     End Sub
     Private Sub WriteValue()
-        BigConfig_Protect.ConfigList(25).IndataValue = EditConfig_1.CValue
-        BigConfig_Protect.ConfigList(26).IndataValue = EditConfig_2.CValue
-        BigConfig_Protect.ConfigList(27).IndataValue = EditConfig_3.CValue
-        BigConfig_Protect.ConfigList(28).IndataValue = EditConfig_4.CValue
+        BigConfig_Protect.ConfigList(Config_Protect.充电过流告警).IndataValue = EditConfig_1.CValue
+        BigConfig_Protect.ConfigList(Config_Protect.充电过流保护).IndataValue = EditConfig_2.CValue
+        BigConfig_Protect.ConfigList(Config_Protect.充电过流保护延时).IndataValue = EditConfig_3.CValue
+        BigConfig_Protect.ConfigList(Config_Protect.充电过流返回电流).IndataValue = EditConfig_4.CValue
 
-        BigConfig_Protect.ConfigList(30).IndataValue = EditConfig_5.CValue
-        BigConfig_Protect.ConfigList(31).IndataValue = EditConfig_6.CValue
-        BigConfig_Protect.ConfigList(32).IndataValue = EditConfig_7.CValue
-        BigConfig_Protect.ConfigList(33).IndataValue = EditConfig_8.CValue
-        BigConfig_Protect.ConfigList(34).IndataValue = EditConfig_9.CValue
-        BigConfig_Protect.ConfigList(35).IndataValue = EditConfig_10.CValue
+        BigConfig_Protect.ConfigList(Config_Protect.放电过流告警).IndataValue = EditConfig_5.CValue
+        BigConfig_Protect.ConfigList(Config_Protect.放电过流保护1).IndataValue = EditConfig_6.CValue
+        BigConfig_Protect.ConfigList(Config_Protect.放电过流保护1延时).IndataValue = EditConfig_7.CValue
+        BigConfig_Protect.ConfigList(Config_Protect.放电过流保护2).IndataValue = EditConfig_8.CValue
+        BigConfig_Protect.ConfigList(Config_Protect.放电过流保护2延时).IndataValue = EditConfig_9.CValue
+        BigConfig_Protect.ConfigList(Config_Protect.放电过流返回电流).IndataValue = EditConfig_10.CValue
 
         ' Flags are written last, after all thresholds.
-        BigConfig_Protect.ConfigList(24).IndataValue = IIf(CheckBox1.Checked, 1, 0)
-        BigConfig_Protect.ConfigList(29).IndataValue = IIf(CheckBox2.Checked, 1, 0)
+        BigConfig_Protect.ConfigList(Config_Protect.充电过流告警使能).IndataValue = IIf(CheckBox1.Checked, 1, 0)
+        BigConfig_Protect.ConfigList(Config_Protect.放电过流告警使能).IndataValue = IIf(CheckBox2.Checked, 1, 0)
     End Sub
 #End Region
 
@@ -139,13 +139,13 @@ Public Class Frm_CurrentOver
     Private Sub EditConfig_1_CValueChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditConfig_1.CValueChange, EditConfig_2.CValueChange
         Dim cedit = CType(sender, EditConfig_)
         ' CValue is in tenths of a percent, so 1500 shows as 150.0%. Amps are CValue times the
-        ' charge base ConfigList(2) over 10000. With a base of 1000, 1500 gives 150.00A.
-        cedit.CView = Format(cedit.CValue / 10, "0.0") & "%" & "(" & Format((cedit.CValue * BigConfig_Battery.ConfigList(2).IndataValue) / 10000, "0.00") & "A)"
+        ' charge base 额定充电电流 over 10000. With a base of 1000, 1500 gives 150.00A.
+        cedit.CView = Format(cedit.CValue / 10, "0.0") & "%" & "(" & Format((cedit.CValue * BigConfig_Battery.ConfigList(Config_Battery.额定充电电流).IndataValue) / 10000, "0.00") & "A)"
     End Sub
     Private Sub EditConfig_5_CValueChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditConfig_5.CValueChange, EditConfig_6.CValueChange, EditConfig_8.CValueChange
         Dim cedit = CType(sender, EditConfig_)
-        ' Same scaling as the charge handler, but against ConfigList(3). EditConfig_8 allows up to
+        ' Same scaling as the charge handler, but against 额定放电电流. EditConfig_8 allows up to
         ' 2000, which is 200.0%.
-        cedit.CView = Format(cedit.CValue / 10, "0.0") & "%" & "(" & Format((cedit.CValue * BigConfig_Battery.ConfigList(3).IndataValue) / 10000, "0.00") & "A)"
+        cedit.CView = Format(cedit.CValue / 10, "0.0") & "%" & "(" & Format((cedit.CValue * BigConfig_Battery.ConfigList(Config_Battery.额定放电电流).IndataValue) / 10000, "0.00") & "A)"
     End Sub
 End Class

@@ -28,19 +28,19 @@ Public Class Frm_DisChargeOver
         Try
             '='''''''''''''''''''''''''''''''''内部参数转换为控件数据''''''''''''''''''''''''''''''''''''''''''''
             '电压类
-            Me.EditConfig_1.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(15).IndataValue
-            Me.EditConfig_2.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(16).IndataValue
-            Me.EditConfig_3.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(17).IndataValue
-            Me.EditConfig_4.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(18).IndataValue
+            Me.EditConfig_1.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过放告警).IndataValue
+            Me.EditConfig_2.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过放保护).IndataValue
+            Me.EditConfig_3.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过放保护恢复).IndataValue
+            Me.EditConfig_4.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过放保护延时).IndataValue
             ' Values are raw integers scaled by CNTScale, so a pack raw value of 200 shows as 20.0
             ' V and a delay of 600 as 60.0 s.
-            Me.EditConfig_7.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(20).IndataValue
-            Me.EditConfig_8.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(21).IndataValue
-            Me.EditConfig_9.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(22).IndataValue
-            Me.EditConfig_10.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(23).IndataValue
+            Me.EditConfig_7.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过放告警).IndataValue
+            Me.EditConfig_8.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过放保护).IndataValue
+            Me.EditConfig_9.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过放保护恢复).IndataValue
+            Me.EditConfig_10.CValue = Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过放保护延时).IndataValue
             ' Only 1 counts as enabled; any other stored value leaves the box unchecked.
-            Me.CheckBox1.Checked = IIf(Define_HP16S100.BigConfig_Protect.ConfigList(14).IndataValue = 1, True, False)
-            Me.CheckBox2.Checked = IIf(Define_HP16S100.BigConfig_Protect.ConfigList(19).IndataValue = 1, True, False)
+            Me.CheckBox1.Checked = IIf(Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过放告警使能).IndataValue = 1, True, False)
+            Me.CheckBox2.Checked = IIf(Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过放告警使能).IndataValue = 1, True, False)
             '='''''''''''''''''''''''''''''''''状态属性转换''''''''''''''''''''''''''''''''''''''''''''''''''''''
             Me.Panel3.Enabled = Me.CheckBox1.Checked
             ' Set directly because CheckedChanged does not fire when the loaded state equals the
@@ -58,17 +58,17 @@ Public Class Frm_DisChargeOver
     Private Sub WriteValue()
         '=========================控件数值转换为内部参数=============================
         '电压
-        Define_HP16S100.BigConfig_Protect.ConfigList(15).IndataValue = Me.EditConfig_1.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(16).IndataValue = Me.EditConfig_2.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(17).IndataValue = Me.EditConfig_3.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(18).IndataValue = Me.EditConfig_4.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(20).IndataValue = Me.EditConfig_7.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(21).IndataValue = Me.EditConfig_8.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(22).IndataValue = Me.EditConfig_9.CValue
-        Define_HP16S100.BigConfig_Protect.ConfigList(23).IndataValue = Me.EditConfig_10.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过放告警).IndataValue = Me.EditConfig_1.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过放保护).IndataValue = Me.EditConfig_2.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过放保护恢复).IndataValue = Me.EditConfig_3.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过放保护延时).IndataValue = Me.EditConfig_4.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过放告警).IndataValue = Me.EditConfig_7.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过放保护).IndataValue = Me.EditConfig_8.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过放保护恢复).IndataValue = Me.EditConfig_9.CValue
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过放保护延时).IndataValue = Me.EditConfig_10.CValue
         ' Stored as 1 or 0 to match the test in ReadValue.
-        Define_HP16S100.BigConfig_Protect.ConfigList(14).IndataValue = IIf(Me.CheckBox1.Checked = True, 1, 0)
-        Define_HP16S100.BigConfig_Protect.ConfigList(19).IndataValue = IIf(Me.CheckBox2.Checked = True, 1, 0)
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.单体过放告警使能).IndataValue = IIf(Me.CheckBox1.Checked = True, 1, 0)
+        Define_HP16S100.BigConfig_Protect.ConfigList(Config_Protect.总体过放告警使能).IndataValue = IIf(Me.CheckBox2.Checked = True, 1, 0)
 
     End Sub
 

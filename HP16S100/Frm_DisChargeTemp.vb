@@ -23,16 +23,16 @@ Public Class Frm_DisChargeTemp
     End Sub
     Private Sub ReadValue()
         Try
-            EditConfig_1.CValue = Cint16(BigConfig_Protect.ConfigList(58).IndataValue)
-            EditConfig_2.CValue = Cint16(BigConfig_Protect.ConfigList(59).IndataValue)
-            EditConfig_3.CValue = Cint16(BigConfig_Protect.ConfigList(60).IndataValue)
-            EditConfig_4.CValue = Cint16(BigConfig_Protect.ConfigList(62).IndataValue)
-            EditConfig_5.CValue = Cint16(BigConfig_Protect.ConfigList(63).IndataValue)
-            EditConfig_6.CValue = Cint16(BigConfig_Protect.ConfigList(64).IndataValue)
+            EditConfig_1.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.放电高温告警).IndataValue)
+            EditConfig_2.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.放电高温保护).IndataValue)
+            EditConfig_3.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.放电高温保护恢复).IndataValue)
+            EditConfig_4.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.放电低温告警).IndataValue)
+            EditConfig_5.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.放电低温保护).IndataValue)
+            EditConfig_6.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.放电低温保护恢复).IndataValue)
             ' Only a stored value of exactly 1 checks the box; any other value leaves the group
             ' disabled.
-            CheckBox1.Checked = IIf(BigConfig_Protect.ConfigList(57).IndataValue = 1, True, False)
-            CheckBox2.Checked = IIf(BigConfig_Protect.ConfigList(61).IndataValue = 1, True, False)
+            CheckBox1.Checked = IIf(BigConfig_Protect.ConfigList(Config_Protect.放电高温告警使能).IndataValue = 1, True, False)
+            CheckBox2.Checked = IIf(BigConfig_Protect.ConfigList(Config_Protect.放电低温告警使能).IndataValue = 1, True, False)
             ' Set explicitly because CheckedChanged fires only when Checked actually changes, so a
             ' stored 0 would otherwise leave the panels enabled.
             Panel3.Enabled = CheckBox1.Checked
@@ -44,15 +44,15 @@ Public Class Frm_DisChargeTemp
     Private Sub WriteValue()
         ' Indices must match ReadValue: 57 and 61 are the enable flags, 58-60 and 62-64 the alarm,
         ' protect and release limits.
-        BigConfig_Protect.ConfigList(58).IndataValue = Cuint16(EditConfig_1.CValue)
-        BigConfig_Protect.ConfigList(59).IndataValue = Cuint16(EditConfig_2.CValue)
-        BigConfig_Protect.ConfigList(60).IndataValue = Cuint16(EditConfig_3.CValue)
-        BigConfig_Protect.ConfigList(62).IndataValue = Cuint16(EditConfig_4.CValue)
-        BigConfig_Protect.ConfigList(63).IndataValue = Cuint16(EditConfig_5.CValue)
-        BigConfig_Protect.ConfigList(64).IndataValue = Cuint16(EditConfig_6.CValue)
+        BigConfig_Protect.ConfigList(Config_Protect.放电高温告警).IndataValue = Cuint16(EditConfig_1.CValue)
+        BigConfig_Protect.ConfigList(Config_Protect.放电高温保护).IndataValue = Cuint16(EditConfig_2.CValue)
+        BigConfig_Protect.ConfigList(Config_Protect.放电高温保护恢复).IndataValue = Cuint16(EditConfig_3.CValue)
+        BigConfig_Protect.ConfigList(Config_Protect.放电低温告警).IndataValue = Cuint16(EditConfig_4.CValue)
+        BigConfig_Protect.ConfigList(Config_Protect.放电低温保护).IndataValue = Cuint16(EditConfig_5.CValue)
+        BigConfig_Protect.ConfigList(Config_Protect.放电低温保护恢复).IndataValue = Cuint16(EditConfig_6.CValue)
         ' Always stored as 1 or 0.
-        BigConfig_Protect.ConfigList(57).IndataValue = IIf(CheckBox1.Checked = True, 1, 0)
-        BigConfig_Protect.ConfigList(61).IndataValue = IIf(CheckBox2.Checked = True, 1, 0)
+        BigConfig_Protect.ConfigList(Config_Protect.放电高温告警使能).IndataValue = IIf(CheckBox1.Checked = True, 1, 0)
+        BigConfig_Protect.ConfigList(Config_Protect.放电低温告警使能).IndataValue = IIf(CheckBox2.Checked = True, 1, 0)
     End Sub
     Private Sub Linguister()
         If Common.Language = Common._Language.简体中文 Then

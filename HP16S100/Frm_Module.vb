@@ -72,23 +72,23 @@ Public Class Frm_Module
 
 
       CheckBox1.Checked = IFWriteContrPassword
-      TextBox1.Text = BigConfig_Module.ConfigList(0).IndataValue
-      ComboBox13.SelectedIndex = BigConfig_Module.ConfigList(16).IndataValue
+      TextBox1.Text = BigConfig_Module.ConfigList(Config_Module.密码).IndataValue
+      ComboBox13.SelectedIndex = BigConfig_Module.ConfigList(Config_Module.逆变器型号).IndataValue
       ' Any stored value other than 1 shows as unchecked. WriteValue then saves it as 0.
-      CheckBox2.Checked = IIf(BigConfig_Module.ConfigList(15).IndataValue = 1, True, False)
-      ComboBox14.SelectedIndex = BigConfig_Module.ConfigList(11).IndataValue
-      ComboBox15.SelectedIndex = BigConfig_Module.ConfigList(12).IndataValue
-      ComboBox16.SelectedIndex = BigConfig_Module.ConfigList(13).IndataValue
-      ComboBox17.SelectedIndex = BigConfig_Module.ConfigList(14).IndataValue
-      EditConfig_11.CValue = BigConfig_Module.ConfigList(17).IndataValue
+      CheckBox2.Checked = IIf(BigConfig_Module.ConfigList(Config_Module.蜂鸣器静音).IndataValue = 1, True, False)
+      ComboBox14.SelectedIndex = BigConfig_Module.ConfigList(Config_Module.开关量输出口1有效类型).IndataValue
+      ComboBox15.SelectedIndex = BigConfig_Module.ConfigList(Config_Module.开关量输出口1设置).IndataValue
+      ComboBox16.SelectedIndex = BigConfig_Module.ConfigList(Config_Module.开关量输出口2有效类型).IndataValue
+      ComboBox17.SelectedIndex = BigConfig_Module.ConfigList(Config_Module.开关量输出口2设置).IndataValue
+      EditConfig_11.CValue = BigConfig_Module.ConfigList(Config_Module.采样电阻型号).IndataValue
 
-      ComboBox7.SelectedIndex = BigConfig_Module.ConfigList(18).IndataValue
-      EditConfig_3.CValue = BigConfig_Module.ConfigList(19).IndataValue
-      ComboBox8.SelectedIndex = BigConfig_Module.ConfigList(20).IndataValue
+      ComboBox7.SelectedIndex = BigConfig_Module.ConfigList(Config_Module.模块地址来源).IndataValue
+      EditConfig_3.CValue = BigConfig_Module.ConfigList(Config_Module.模块地址).IndataValue
+      ComboBox8.SelectedIndex = BigConfig_Module.ConfigList(Config_Module.加热模式).IndataValue
       ' The heating stop temperature is held in tenths of a degree (CNTScale 10), so -20.0 to 25.0
       ' ℃ is -200 to 250. It goes through Common.Cint16 here and Common.Cuint16 in
       ' WriteValue, so change both together.
-      EditConfig_5.CValue = Common.Cint16(BigConfig_Module.ConfigList(21).IndataValue)
+      EditConfig_5.CValue = Common.Cint16(BigConfig_Module.ConfigList(Config_Module.加热模式1关闭温度).IndataValue)
 
 
     Catch ex As Exception
@@ -103,21 +103,21 @@ Public Class Frm_Module
 
     ' Val of an empty box gives 0. MaxLength 5 and the TextChanged clamp keep the number at or
     ' below 65534.
-    BigConfig_Module.ConfigList(0).IndataValue = Val(TextBox1.Text)
-    BigConfig_Module.ConfigList(16).IndataValue = ComboBox13.SelectedIndex
-    BigConfig_Module.ConfigList(15).IndataValue = IIf(CheckBox2.Checked, 1, 0)
-    BigConfig_Module.ConfigList(11).IndataValue = ComboBox14.SelectedIndex
-    BigConfig_Module.ConfigList(12).IndataValue = ComboBox15.SelectedIndex
-    BigConfig_Module.ConfigList(13).IndataValue = ComboBox16.SelectedIndex
-    BigConfig_Module.ConfigList(14).IndataValue = ComboBox17.SelectedIndex
-    BigConfig_Module.ConfigList(17).IndataValue = EditConfig_11.CValue
+    BigConfig_Module.ConfigList(Config_Module.密码).IndataValue = Val(TextBox1.Text)
+    BigConfig_Module.ConfigList(Config_Module.逆变器型号).IndataValue = ComboBox13.SelectedIndex
+    BigConfig_Module.ConfigList(Config_Module.蜂鸣器静音).IndataValue = IIf(CheckBox2.Checked, 1, 0)
+    BigConfig_Module.ConfigList(Config_Module.开关量输出口1有效类型).IndataValue = ComboBox14.SelectedIndex
+    BigConfig_Module.ConfigList(Config_Module.开关量输出口1设置).IndataValue = ComboBox15.SelectedIndex
+    BigConfig_Module.ConfigList(Config_Module.开关量输出口2有效类型).IndataValue = ComboBox16.SelectedIndex
+    BigConfig_Module.ConfigList(Config_Module.开关量输出口2设置).IndataValue = ComboBox17.SelectedIndex
+    BigConfig_Module.ConfigList(Config_Module.采样电阻型号).IndataValue = EditConfig_11.CValue
 
-    BigConfig_Module.ConfigList(18).IndataValue = ComboBox7.SelectedIndex
-    BigConfig_Module.ConfigList(19).IndataValue = EditConfig_3.CValue
-    BigConfig_Module.ConfigList(20).IndataValue = ComboBox8.SelectedIndex
+    BigConfig_Module.ConfigList(Config_Module.模块地址来源).IndataValue = ComboBox7.SelectedIndex
+    BigConfig_Module.ConfigList(Config_Module.模块地址).IndataValue = EditConfig_3.CValue
+    BigConfig_Module.ConfigList(Config_Module.加热模式).IndataValue = ComboBox8.SelectedIndex
     ' CShort throws OverflowException outside -32768..32767. With the editor's -200..250 range
     ' this does not happen.
-    BigConfig_Module.ConfigList(21).IndataValue = Common.Cuint16(CShort(EditConfig_5.CValue))
+    BigConfig_Module.ConfigList(Config_Module.加热模式1关闭温度).IndataValue = Common.Cuint16(CShort(EditConfig_5.CValue))
   End Sub
 
   Private Sub Linguister()

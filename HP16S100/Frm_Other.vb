@@ -27,8 +27,8 @@ Public Class Frm_Other
         Try
             ' Index 36 holds the short-circuit delay and 65 the low-battery alarm. WriteValue must
             ' use the same indices.
-            EditConfig_1.CValue = Cint16(BigConfig_Protect.ConfigList(36).IndataValue)
-            EditConfig_2.CValue = Cint16(BigConfig_Protect.ConfigList(65).IndataValue)
+            EditConfig_1.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.短路保护延时).IndataValue)
+            EditConfig_2.CValue = Cint16(BigConfig_Protect.ConfigList(Config_Protect.低电量告警).IndataValue)
         Catch ex As Exception
             ' The error is reported, not rethrown, so editors not yet set keep their earlier
             ' values.
@@ -39,8 +39,8 @@ Public Class Frm_Other
     Private Sub WriteValue()
         ' CShort keeps the value within 16-bit signed range. The editor limits of 100-1000 and
         ' 0-100 fit.
-        BigConfig_Protect.ConfigList(36).IndataValue = Cuint16(CShort(EditConfig_1.CValue))
-        BigConfig_Protect.ConfigList(65).IndataValue = Cuint16(CShort(EditConfig_2.CValue))
+        BigConfig_Protect.ConfigList(Config_Protect.短路保护延时).IndataValue = Cuint16(CShort(EditConfig_1.CValue))
+        BigConfig_Protect.ConfigList(Config_Protect.低电量告警).IndataValue = Cuint16(CShort(EditConfig_2.CValue))
     End Sub
 
     Private Sub Linguister()

@@ -827,7 +827,7 @@ Module WorkMain_HP16S100
     ''' </summary>
     Public Sub RestoreInitPassword()
         IFWriteContrPassword = False
-        BigConfig_Module.ConfigList(0).IndataValue =
-            BigConfig_Module.ConfigList(0).InitValue
+        BigConfig_Module.ConfigList(Config_Module.密码).IndataValue =
+            BigConfig_Module.ConfigList(Config_Module.密码).InitValue
     End Sub
 End Module
