@@ -89,7 +89,7 @@ Module Mod_MoreEvent_HP16S100
             End If
             ReDim MoreEventRecord_Big(EventMaxNum - 1)
             For actgrp As Int16 = 0 To EventMaxNum - 1
-                If ReadWriteDataHistory(ModAddr, 20, 2, actgrp + 1, 0, 9, 0) = False Then
+                If ReadWriteDataHistory(ModAddr, 20, 2, actgrp + 1, 0, enum_MoreEventRecord_Big.总数, 0) = False Then
                     ReadMoreEventlog_Big = False
                     Exit Function
                 End If
@@ -165,7 +165,7 @@ Module Mod_MoreEvent_HP16S100
             For actgrp As Int16 = 0 To 59
                 ' Words 0 to 8 of each event are the summary read below. Snapshots follow in
                 ' 29-word blocks: block 0 starts at word 9, block 1 at 38, block 59 at 1720.
-                If ReadWriteDataHistory(ModAddr, 20, 2, startAddr, 9 + ListLen * actgrp, ListLen, 0) = False Then
+                If ReadWriteDataHistory(ModAddr, 20, 2, startAddr, enum_MoreEventRecord_Big.总数 + ListLen * actgrp, ListLen, 0) = False Then
                     ReadMoreEventlog_Small = False
                     Exit Function
                 End If

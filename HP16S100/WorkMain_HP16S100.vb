@@ -159,11 +159,11 @@ Module WorkMain_HP16S100
 
                     ' Bit 3 takes priority over bit 2, and bit 2 over bit 1. With none set the
                     ' state is normal.
-                    If BitByteN(BitData(0), 3) Then
+                    If BitByteN(BitData(0), JianKong0.故障) Then
                         AlarmType = _AlarmType.停机报警
-                    ElseIf BitByteN(BitData(0), 2) Then
+                    ElseIf BitByteN(BitData(0), JianKong0.保护) Then
                         AlarmType = _AlarmType.保护
-                    ElseIf BitByteN(BitData(0), 1) Then
+                    ElseIf BitByteN(BitData(0), JianKong0.告警) Then
                         AlarmType = _AlarmType.警告报警
                     Else
                         AlarmType = _AlarmType.无报警
