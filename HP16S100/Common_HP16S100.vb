@@ -26,7 +26,7 @@ Module Common_HP16S100
         NorleNix.Common.debugPrint("#############880 波特率" & COM.BaudRate & "停止位" & COM.StopBits)
 
         Dim SData() As Byte
-        Dim ByteNo, X, C, Y, Z As UInt16
+        Dim ByteNo, X, ReadLen, StartAddrTemp, MaxLen As UInt16
         Dim Flag As Boolean
         Dim Trial As Short = 1
         Dim Indexs As Byte = 3
@@ -40,9 +40,9 @@ Module Common_HP16S100
 ReWriteAll:
         ' A frame holds at most 93 registers over USB. On serial it holds 40 at 2400/4800 baud and
         ' 120 otherwise. Only function 3 and 4 requests are split: 250 registers at 9600 baud go out
-        ' as 120, 120 and 10, at offsets Y = 0, 120 and 240.
+        ' as 120, 120 and 10, at offsets StartAddrTemp = 0, 120 and 240.
         If USB_Com Then
-            Z = 93
+            MaxLen = 93
             ' On USB the address byte is replaced by a rolling counter from 1 to 255 (255 wraps to
             ' 1), so the Addr argument is ignored there. A retry from ReWriteHalf reuses the same
             ' value.
@@ -53,16 +53,16 @@ ReWriteAll:
             Addr = YzCode
         Else
             If _BaudRate = 2400 Or _BaudRate = 4800 Then
-                Z = 40
+                MaxLen = 40
             Else
-                Z = 120
+                MaxLen = 120
             End If
         End If
 
-        If DataLeng > Z And (FunNum = 3 Or FunNum = 4) Then
-            C = Z
+        If DataLeng > MaxLen And (FunNum = 3 Or FunNum = 4) Then
+            ReadLen = MaxLen
         Else
-            C = DataLeng
+            ReadLen = DataLeng
         End If
 
 ReWriteHalf:
@@ -74,22 +74,22 @@ ReWriteHalf:
 
         If ByteNum = 0 Then
             If FunNum = 1 Then
-                If C <= 8 Then
+                If ReadLen <= 8 Then
                     ByteNum = 6
-                ElseIf C > 8 And C <= 16 Then
+                ElseIf ReadLen > 8 And ReadLen <= 16 Then
                     ByteNum = 7
                 Else
                     ' Function 1 packs one item per bit. The reply is 3 header bytes, then the
-                    ' data bytes (C / 8 rounded up), then 2 CRC bytes. Example: C = 20 gives 2 + 1
+                    ' data bytes (ReadLen / 8 rounded up), then 2 CRC bytes. Example: ReadLen = 20 gives 2 + 1
                     ' + 5 = 8 bytes, 3 of them data.
-                    ByteNum = C \ 8 + IIf(C Mod 8 <> 0, 1, 0) + 5
+                    ByteNum = ReadLen \ 8 + IIf(ReadLen Mod 8 <> 0, 1, 0) + 5
                 End If
                 ByteNo = ByteNum - 5
                 Indexs = 3
             ElseIf FunNum = 3 Or FunNum = 4 Then
                 ' Each register is two data bytes, plus 5 framing bytes per reply. A 120-register
                 ' chunk expects 245 bytes.
-                ByteNum = C * 2 + 5
+                ByteNum = ReadLen * 2 + 5
                 ByteNo = ByteNum - 5
                 Indexs = 3
             ElseIf FunNum = 5 Then
@@ -117,10 +117,10 @@ ReWriteHalf:
         ReDim SData(7)
         SData(0) = Addr
         SData(1) = FunNum
-        SData(2) = (StartAddr + Y) \ 256
-        SData(3) = (StartAddr + Y) And &HFF
-        SData(4) = (C) \ 256
-        SData(5) = (C) And &HFF
+        SData(2) = (StartAddr + StartAddrTemp) \ 256
+        SData(3) = (StartAddr + StartAddrTemp) And &HFF
+        SData(4) = (ReadLen) \ 256
+        SData(5) = (ReadLen) And &HFF
 
         ' The CRC registers are preset to FF FF for every frame, and the low byte is sent first.
         CRCH = 255
@@ -198,9 +198,9 @@ ReWriteHalf:
         Next
 
         ' InData is resized before the CRC check, and Preserve keeps the chunks already stored
-        ' below offset Y. Example: the second 120-register chunk has ByteNo 240, so the upper
+        ' below offset StartAddrTemp. Example: the second 120-register chunk has ByteNo 240, so the upper
         ' bound is 240 / 2 - 1 + 120 = 239.
-        ReDim Preserve Define_HP16S100.InData(ByteNo / 2 - 1 + Y)
+        ReDim Preserve Define_HP16S100.InData(ByteNo / 2 - 1 + StartAddrTemp)
 
         If SData(ByteNum - 2) = CRCL And SData(ByteNum - 1) = CRCH Then
             If FunNum = 1 Then
@@ -209,10 +209,10 @@ ReWriteHalf:
                 Next
             Else
                 For X = 0 To ByteNo - 1 Step 2
-                    Define_HP16S100.InData(X \ 2 + Y) = SData(X + Indexs)
-                    ' Registers arrive high byte first: bytes 12 34 become 1234 hex in InData(Y +
+                    Define_HP16S100.InData(X \ 2 + StartAddrTemp) = SData(X + Indexs)
+                    ' Registers arrive high byte first: bytes 12 34 become 1234 hex in InData(StartAddrTemp +
                     ' X \ 2).
-                    Define_HP16S100.InData(X \ 2 + Y) = CUShort(Define_HP16S100.InData(X \ 2 + Y) << 8) + SData(X + Indexs + 1)
+                    Define_HP16S100.InData(X \ 2 + StartAddrTemp) = CUShort(Define_HP16S100.InData(X \ 2 + StartAddrTemp) << 8) + SData(X + Indexs + 1)
                 Next
             End If
             Flag = True
@@ -226,12 +226,12 @@ ReWriteHalf:
             GoTo fault
         End If
 
-        ' This moves on to the next chunk. Y advances the register offset both in the request and
+        ' This moves on to the next chunk. StartAddrTemp advances the register offset both in the request and
         ' in InData.
-        If DataLeng > Z Then
+        If DataLeng > MaxLen Then
             If FunNum <> 1 And FunNum <> 5 And FunNum <> 6 Then
-                Y = Y + Z
-                DataLeng = DataLeng - Z
+                StartAddrTemp = StartAddrTemp + MaxLen
+                DataLeng = DataLeng - MaxLen
                 ByteNum = 0
                 GoTo ReWriteAll
             End If
@@ -256,7 +256,7 @@ fault:
         NorleNix.Common.debugPrint("#############880 波特率" & COM.BaudRate & "停止位" & COM.StopBits)
 
         Dim SData() As Byte
-        Dim ByteNo, X, C, Y, Z As UInt16
+        Dim ByteNo, X, ReadLen, StartAddrTemp, MaxLen As UInt16
         Dim Flag As Boolean
         Dim Trial As Short = 3
         Dim Indexs As Byte = 3
@@ -269,7 +269,7 @@ fault:
 
 ReWriteAll:
         If USB_Com Then
-            Z = 93
+            MaxLen = 93
             If YzCode = 255 Then
                 YzCode = 0
             End If
@@ -277,16 +277,16 @@ ReWriteAll:
             Addr = YzCode
         Else
             If _BaudRate = 2400 Or _BaudRate = 4800 Then
-                Z = 40
+                MaxLen = 40
             Else
-                Z = 120
+                MaxLen = 120
             End If
         End If
 
-        If DataLeng > Z And (FunNum = 3 Or FunNum = 4) Then
-            C = Z
+        If DataLeng > MaxLen And (FunNum = 3 Or FunNum = 4) Then
+            ReadLen = MaxLen
         Else
-            C = DataLeng
+            ReadLen = DataLeng
         End If
 
 ReWriteHalf:
@@ -298,17 +298,17 @@ ReWriteHalf:
 
         If ByteNum = 0 Then
             If FunNum = 1 Then
-                If C <= 8 Then
+                If ReadLen <= 8 Then
                     ByteNum = 6
-                ElseIf C > 8 And C <= 16 Then
+                ElseIf ReadLen > 8 And ReadLen <= 16 Then
                     ByteNum = 7
                 Else
-                    ByteNum = C \ 8 + IIf(C Mod 8 <> 0, 1, 0) + 5
+                    ByteNum = ReadLen \ 8 + IIf(ReadLen Mod 8 <> 0, 1, 0) + 5
                 End If
                 ByteNo = ByteNum - 5
                 Indexs = 3
             ElseIf FunNum = 3 Or FunNum = 4 Then
-                ByteNum = C * 2 + 5
+                ByteNum = ReadLen * 2 + 5
                 ByteNo = ByteNum - 5
                 Indexs = 3
             ElseIf FunNum = 5 Then
@@ -333,10 +333,10 @@ ReWriteHalf:
         ReDim SData(7)
         SData(0) = Addr
         SData(1) = FunNum
-        SData(2) = (StartAddr + Y) \ 256
-        SData(3) = (StartAddr + Y) And &HFF
-        SData(4) = (C) \ 256
-        SData(5) = (C) And &HFF
+        SData(2) = (StartAddr + StartAddrTemp) \ 256
+        SData(3) = (StartAddr + StartAddrTemp) And &HFF
+        SData(4) = (ReadLen) \ 256
+        SData(5) = (ReadLen) And &HFF
 
         CRCH = 255
         CRCL = 255
@@ -406,7 +406,7 @@ ReWriteHalf:
             Application.DoEvents()
         Next
 
-        ReDim Preserve Define_HP16S100.InData(ByteNo / 2 - 1 + Y)
+        ReDim Preserve Define_HP16S100.InData(ByteNo / 2 - 1 + StartAddrTemp)
 
         If SData(ByteNum - 2) = CRCL And SData(ByteNum - 1) = CRCH Then
             If FunNum = 1 Then
@@ -415,8 +415,8 @@ ReWriteHalf:
                 Next
             Else
                 For X = 0 To ByteNo - 1 Step 2
-                    Define_HP16S100.InData(X \ 2 + Y) = SData(X + Indexs)
-                    Define_HP16S100.InData(X \ 2 + Y) = CUShort(Define_HP16S100.InData(X \ 2 + Y) << 8) + SData(X + Indexs + 1)
+                    Define_HP16S100.InData(X \ 2 + StartAddrTemp) = SData(X + Indexs)
+                    Define_HP16S100.InData(X \ 2 + StartAddrTemp) = CUShort(Define_HP16S100.InData(X \ 2 + StartAddrTemp) << 8) + SData(X + Indexs + 1)
                 Next
             End If
             Flag = True
@@ -429,10 +429,10 @@ ReWriteHalf:
         End If
 
 
-        If DataLeng > Z Then
+        If DataLeng > MaxLen Then
             If FunNum <> 1 And FunNum <> 5 And FunNum <> 6 Then
-                Y = Y + Z
-                DataLeng = DataLeng - Z
+                StartAddrTemp = StartAddrTemp + MaxLen
+                DataLeng = DataLeng - MaxLen
                 ByteNum = 0
                 Trial = 3
                 GoTo ReWriteAll
@@ -461,11 +461,11 @@ fault:
         ' bytes, using a 32-bit address. For writes, ByteNum carries the payload as a hex string
         ' with two characters per byte. When startProgressBar is given, the shared progress bar
         ' moves from startProgressBar to endProgressBar across the frames.
-        Dim RemainderProgressBar As Short
+        Dim FrameCount As Short
         NorleNix.Common.debugPrint("#######开机界面操作")
 
         Dim SData() As Byte
-        Dim X, C, Y, indexSub, ByteNo, indexData As UInt16
+        Dim FrameOffset, C, FrameLen, indexSub, ByteNo, indexData As UInt16
         Dim Flag As Boolean
         Dim Trial, Indexs As Byte
         Dim PosY As Integer
@@ -477,7 +477,7 @@ fault:
         Indexs = 3
         ByteNo = 0
 
-        X = 0
+        FrameOffset = 0
         PosY = DataLeng
         On Error GoTo fault
         Com_Hold = True
@@ -487,7 +487,7 @@ fault:
         If startProgressBar <> -1 Then
             ' This is the number of 48-byte frames, at least 1. It is computed once, because later
             ' frames jump back to ReWriteAll, below this point. Example: 100 bytes give 3 frames.
-            RemainderProgressBar = IIf(DataLeng <= indexSub, 1, Math.Ceiling(DataLeng / indexSub))
+            FrameCount = IIf(DataLeng <= indexSub, 1, Math.Ceiling(DataLeng / indexSub))
         End If
 
 ReWriteAll:
@@ -500,9 +500,9 @@ ReWriteAll:
         End If
 
         If DataLeng > indexSub Then
-            Y = indexSub
+            FrameLen = indexSub
         Else
-            Y = DataLeng
+            FrameLen = DataLeng
         End If
 
 ReWriteHalf:
@@ -514,14 +514,14 @@ ReWriteHalf:
             ReDim SData(9)
             SData(0) = Addr
             SData(1) = FunNum
-            ' The address is sent big-endian in four bytes, and X is the byte offset of the
+            ' The address is sent big-endian in four bytes, and FrameOffset is the byte offset of the
             ' current frame.
-            SData(2) = (StartAddr + X) \ &H1000000
-            SData(3) = ((StartAddr + X) \ &H10000) And &HFF&
-            SData(4) = (((StartAddr + X) \ &H100) And &HFF&)
-            SData(5) = (((StartAddr + X)) And &HFF&)
-            SData(6) = (Y) \ 256
-            SData(7) = (Y) And &HFF
+            SData(2) = (StartAddr + FrameOffset) \ &H1000000
+            SData(3) = ((StartAddr + FrameOffset) \ &H10000) And &HFF&
+            SData(4) = (((StartAddr + FrameOffset) \ &H100) And &HFF&)
+            SData(5) = (((StartAddr + FrameOffset)) And &HFF&)
+            SData(6) = (FrameLen) \ 256
+            SData(7) = (FrameLen) And &HFF
 
             CRCH = 255
             CRCL = 255
@@ -531,37 +531,37 @@ ReWriteHalf:
             SData(8) = CRCL
             SData(9) = CRCH
         ElseIf FunNum = 10 Then
-            ReDim SData(8 + Y)
+            ReDim SData(8 + FrameLen)
             SData(0) = Addr
             SData(1) = FunNum
-            SData(2) = (StartAddr + X) \ &H1000000
-            SData(3) = ((StartAddr + X) \ &H10000) And &HFF&
-            SData(4) = (((StartAddr + X) \ &H100) And &HFF&)
-            SData(5) = (((StartAddr + X)) And &HFF&)
-            ' The byte count is a single byte here, so Y must stay below 256. The 48-byte frame
+            SData(2) = (StartAddr + FrameOffset) \ &H1000000
+            SData(3) = ((StartAddr + FrameOffset) \ &H10000) And &HFF&
+            SData(4) = (((StartAddr + FrameOffset) \ &H100) And &HFF&)
+            SData(5) = (((StartAddr + FrameOffset)) And &HFF&)
+            ' The byte count is a single byte here, so FrameLen must stay below 256. The 48-byte frame
             ' limit keeps it well inside that.
-            SData(6) = Y
+            SData(6) = FrameLen
 
-            If Y = 0 Then
-                SData(7) = CByte("&h" + ByteNum.Substring(2 * X, 2))
-            ElseIf Y >= 1 Then
-                For indexData = 0 To Y - 1
-                    ' Payload bytes are taken from the hex string at character 2 × (X + index).
-                    ' The frame at X = 48 starts at character 96.
-                    SData(7 + indexData) = CByte("&h" + ByteNum.Substring(2 * indexData + X * 2, 2))
+            If FrameLen = 0 Then
+                SData(7) = CByte("&h" + ByteNum.Substring(2 * FrameOffset, 2))
+            ElseIf FrameLen >= 1 Then
+                For indexData = 0 To FrameLen - 1
+                    ' Payload bytes are taken from the hex string at character 2 × (FrameOffset + index).
+                    ' The frame at FrameOffset = 48 starts at character 96.
+                    SData(7 + indexData) = CByte("&h" + ByteNum.Substring(2 * indexData + FrameOffset * 2, 2))
                 Next
             End If
 
             CRCH = 255
             CRCL = 255
-            ' The CRC covers the 7 header bytes plus Y payload bytes, so a 48-byte frame is 57
+            ' The CRC covers the 7 header bytes plus FrameLen payload bytes, so a 48-byte frame is 57
             ' bytes long.
-            For indexData = 0 To 8 + Y - 2
+            For indexData = 0 To 8 + FrameLen - 2
                 Calc_CRC(SData(indexData))
             Next
 
-            SData(7 + Y) = CRCL
-            SData(8 + Y) = CRCH
+            SData(7 + FrameLen) = CRCL
+            SData(8 + FrameLen) = CRCH
         End If
 
         NorleNix.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "ReadWritePic发送数据" & vbTab & ByteArray2HexString(SData))
@@ -637,12 +637,12 @@ ReWriteHalf:
 
         If startProgressBar <> -1 Then
             ' Example: with start 0, end 90 and 3 frames, the bar shows 0 + Floor(2 × 90 / 3) = 60
-            ' after the frame at X = 48.
-            NorleNix.Common.ProgressBar.Value = startProgressBar + Math.Floor(CUShort(X \ indexSub + 1) * (endProgressBar - startProgressBar) / RemainderProgressBar)
+            ' after the frame at FrameOffset = 48.
+            NorleNix.Common.ProgressBar.Value = startProgressBar + Math.Floor(CUShort(FrameOffset \ indexSub + 1) * (endProgressBar - startProgressBar) / FrameCount)
         End If
 
         If DataLeng > indexSub Then
-            X = X + indexSub
+            FrameOffset = FrameOffset + indexSub
             DataLeng = DataLeng - indexSub
             Trial = 3
             GoTo ReWriteAll
@@ -811,7 +811,7 @@ fault:
                 Flag = True
             Else
                 Dim ProgressStep, Progress As Double
-                Dim indexSusb As Int16
+                Dim bitIndex As Int16
                 ' Example: with 40 records the bar advances 2.5 per record.
                 ProgressStep = 100 / EventValid
                 ReDim EventRecord(EventValid - 1)
@@ -837,57 +837,57 @@ fault:
                         EventRecord(i - 1).EventMinute = Right(Format(InData(3) Mod 256, "00"), 2)
                         EventRecord(i - 1).EventSecond = Right(Format(InData(3) >> 8, "00"), 2)
 
-                        Dim windStr As String = ""
+                        Dim bitNames As String = ""
                         If Language = _Language.简体中文 Then
-                            For indexSusb = 0 To 13
+                            For bitIndex = 0 To 13
                                 ' InData(4) holds the warning bits, InData(6) the protection bits
                                 ' and InData(8) the fault bits. InData(5) and InData(7) are not
                                 ' decoded.
-                                If BitDataN(InData(4), indexSusb) Then
-                                    windStr += Warn_C(indexSusb) + " "
+                                If BitDataN(InData(4), bitIndex) Then
+                                    bitNames += Warn_C(bitIndex) + " "
                                 End If
                             Next
-                            EventRecord(i - 1).EventWarn1 = IIf(windStr.Length > 0, windStr, "无")
+                            EventRecord(i - 1).EventWarn1 = IIf(bitNames.Length > 0, bitNames, "无")
                             EventRecord(i - 1).EventWarn2 = ""
-                            windStr = ""
-                            For indexSusb = 0 To 15
-                                If BitDataN(InData(6), indexSusb) Then
-                                    windStr += Protect_C(indexSusb) + " "
+                            bitNames = ""
+                            For bitIndex = 0 To 15
+                                If BitDataN(InData(6), bitIndex) Then
+                                    bitNames += Protect_C(bitIndex) + " "
                                 End If
                             Next
-                            EventRecord(i - 1).EventProtect1 = IIf(windStr.Length > 0, windStr, "无")
+                            EventRecord(i - 1).EventProtect1 = IIf(bitNames.Length > 0, bitNames, "无")
                             EventRecord(i - 1).EventProtect2 = ""
-                            windStr = ""
-                            For indexSusb = 0 To 7
-                                If BitDataN(InData(8), indexSusb) Then
-                                    windStr += Fault_C(indexSusb) + " "
+                            bitNames = ""
+                            For bitIndex = 0 To 7
+                                If BitDataN(InData(8), bitIndex) Then
+                                    bitNames += Fault_C(bitIndex) + " "
                                 End If
                             Next
-                            EventRecord(i - 1).EventFault1 = IIf(windStr.Length > 0, windStr, "无")
+                            EventRecord(i - 1).EventFault1 = IIf(bitNames.Length > 0, bitNames, "无")
                         ElseIf Language = _Language.繁体中文 Then
                         Else
-                            For indexSusb = 0 To 13
-                                If BitDataN(InData(4), indexSusb) Then
-                                    windStr += Warn_E(indexSusb) + " "
+                            For bitIndex = 0 To 13
+                                If BitDataN(InData(4), bitIndex) Then
+                                    bitNames += Warn_E(bitIndex) + " "
                                 End If
                             Next
-                            EventRecord(i - 1).EventWarn1 = IIf(windStr.Length > 0, windStr, "NONE")
+                            EventRecord(i - 1).EventWarn1 = IIf(bitNames.Length > 0, bitNames, "NONE")
                             EventRecord(i - 1).EventWarn2 = ""
-                            windStr = ""
-                            For indexSusb = 0 To 15
-                                If BitDataN(InData(6), indexSusb) Then
-                                    windStr += Protect_E(indexSusb) + " "
+                            bitNames = ""
+                            For bitIndex = 0 To 15
+                                If BitDataN(InData(6), bitIndex) Then
+                                    bitNames += Protect_E(bitIndex) + " "
                                 End If
                             Next
-                            EventRecord(i - 1).EventProtect1 = IIf(windStr.Length > 0, windStr, "NONE")
+                            EventRecord(i - 1).EventProtect1 = IIf(bitNames.Length > 0, bitNames, "NONE")
                             EventRecord(i - 1).EventProtect2 = ""
-                            windStr = ""
-                            For indexSusb = 0 To 7
-                                If BitDataN(InData(8), indexSusb) Then
-                                    windStr += Fault_E(indexSusb) + " "
+                            bitNames = ""
+                            For bitIndex = 0 To 7
+                                If BitDataN(InData(8), bitIndex) Then
+                                    bitNames += Fault_E(bitIndex) + " "
                                 End If
                             Next
-                            EventRecord(i - 1).EventFault1 = IIf(windStr.Length > 0, windStr, "NONE")
+                            EventRecord(i - 1).EventFault1 = IIf(bitNames.Length > 0, bitNames, "NONE")
                         End If
 
                         ' Scaling: pack voltage in 0.01 V, current as signed 0.01 A, SOC and SOH
@@ -972,7 +972,7 @@ End1:
     Public Function ReadWriteDataHistory(ByVal Addr As Byte, ByVal FunNum As Byte, ByVal HorB As UInt16, ByVal Index As UInt16, Optional ByVal StartAddr As Integer = 0, Optional ByVal DataLeng As UInt16 = 46, Optional ByVal ByteNum As UInt16 = 0) As Boolean
         NorleNix.Common.debugPrint("#############880 波特率" & COM.BaudRate & "停止位" & COM.StopBits)
         Dim SData() As Byte
-        Dim ByteNo, X, C, Y, Z As UInt16
+        Dim ByteNo, X, ReadLen, StartAddrTemp, MaxLen As UInt16
         Dim Flag As Boolean
         Dim Trial As Short = 3
         Dim Indexs As Byte = 4
@@ -986,19 +986,19 @@ End1:
 
 ReWriteAll:
         If USB_Com Then
-            Z = 93
+            MaxLen = 93
             If YzCode = 255 Then
                 YzCode = 0
             End If
             YzCode += 1
             Addr = YzCode
         Else
-            Z = 120
+            MaxLen = 120
         End If
 
-        C = Z
-        ' C always equals DataLeng here, so the request is never split.
-        C = DataLeng
+        ReadLen = MaxLen
+        ' ReadLen always equals DataLeng here, so the request is never split.
+        ReadLen = DataLeng
 
 ReWriteHalf:
         Flag = False
@@ -1011,8 +1011,8 @@ ReWriteHalf:
             ' Only function 20 has a known reply length. Any other function sends its frame and
             ' returns False.
             If FunNum = 20 Then
-                ByteNum = C * 2 + 6
-                ByteNo = C * 2
+                ByteNum = ReadLen * 2 + 6
+                ByteNo = ReadLen * 2
                 Indexs = 4
             End If
         End If
@@ -1021,12 +1021,12 @@ ReWriteHalf:
         SData(0) = Addr
         SData(1) = FunNum
         SData(2) = HorB
-        SData(3) = (Index + Y) \ 256
-        SData(4) = (Index + Y) And &HFF
-        SData(5) = (StartAddr + Y) \ 256
-        SData(6) = (StartAddr + Y) And &HFF
-        SData(7) = (C) \ 256
-        SData(8) = (C) And &HFF
+        SData(3) = (Index + StartAddrTemp) \ 256
+        SData(4) = (Index + StartAddrTemp) And &HFF
+        SData(5) = (StartAddr + StartAddrTemp) \ 256
+        SData(6) = (StartAddr + StartAddrTemp) And &HFF
+        SData(7) = (ReadLen) \ 256
+        SData(8) = (ReadLen) And &HFF
 
         CRCH = 255
         CRCL = 255
@@ -1099,7 +1099,7 @@ ReWriteHalf:
             Application.DoEvents()
         Next
 
-        ReDim Preserve Define_HP16S100.InData(ByteNo / 2 - 1 + Y)
+        ReDim Preserve Define_HP16S100.InData(ByteNo / 2 - 1 + StartAddrTemp)
 
         If SData(ByteNum - 2) = CRCL And SData(ByteNum - 1) = CRCH Then
             If FunNum = 1 Then
@@ -1108,8 +1108,8 @@ ReWriteHalf:
                 Next
             Else
                 For X = 0 To ByteNo - 1 Step 2
-                    Define_HP16S100.InData(X \ 2 + Y) = SData(X + Indexs)
-                    Define_HP16S100.InData(X \ 2 + Y) = CUShort(Define_HP16S100.InData(X \ 2 + Y) << 8) + SData(X + Indexs + 1)
+                    Define_HP16S100.InData(X \ 2 + StartAddrTemp) = SData(X + Indexs)
+                    Define_HP16S100.InData(X \ 2 + StartAddrTemp) = CUShort(Define_HP16S100.InData(X \ 2 + StartAddrTemp) << 8) + SData(X + Indexs + 1)
                 Next
             End If
             Flag = True
@@ -1120,10 +1120,10 @@ ReWriteHalf:
             If Trial > 0 Then GoTo ReWriteHalf
         End If
 
-        If DataLeng > Z Then
+        If DataLeng > MaxLen Then
             If FunNum <> 1 And FunNum <> 5 And FunNum <> 6 Then
-                Y = Y + Z
-                DataLeng = DataLeng - Z
+                StartAddrTemp = StartAddrTemp + MaxLen
+                DataLeng = DataLeng - MaxLen
                 ByteNum = 0
                 GoTo ReWriteAll
             End If
@@ -1378,7 +1378,7 @@ fault:
         Dim NewFont As Font = Com.Font
         Dim g As Graphics = Com.CreateGraphics
         ' Room for the scrollbar is added only when the list has more items than MaxDropDownItems.
-        Dim Quantitate As Int32 = IIf(Com.Items.Count > Com.MaxDropDownItems, _
+        Dim scrollBarWidth As Int32 = IIf(Com.Items.Count > Com.MaxDropDownItems, _
                                   SystemInformation.VerticalScrollBarWidth, 0)
 
         Try
@@ -1388,7 +1388,7 @@ fault:
                 ' Not string -> do nothing
                 If Not strtmp Is Nothing Then
 
-                    wDiff = g.MeasureString(strtmp.ToString.Trim, NewFont).Width + Quantitate
+                    wDiff = g.MeasureString(strtmp.ToString.Trim, NewFont).Width + scrollBarWidth
                     ' The width only grows and never drops below the current DropDownWidth.
                     If wMax < wDiff Then wMax = wDiff
                 End If

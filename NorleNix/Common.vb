@@ -626,7 +626,7 @@ Public Class Common
         debugPrint("#############880 波特率" & COM.BaudRate & "停止位" & COM.StopBits)
         debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "ReadWriteData功能码" & FunNum & "起始地址" & vbTab & StartAddr & "长度" & CUInt(DataLeng))
         Dim A() As Byte
-        Dim num As UShort
+        Dim ByteNo As UShort  '数据字节数
         ' This is one budget for the whole call: three attempts in total, and it is not reset
         ' between chunks.
         Dim resendNum As Short = 3
@@ -638,7 +638,7 @@ Public Class Common
         Dim ReadLen As UShort  '每次循环读取长度
         Dim MaxLen As UShort
         StartAddrTemp = 0
-        num = 0
+        ByteNo = 0
         pos = 3
         ' Any runtime error jumps to Exs, and the call reports failure.
         On Error GoTo Exs
@@ -679,29 +679,29 @@ Read:
                 If ReadLen <= 8 Then ByteNum = 6
                 If (ReadLen > 8) And (ReadLen <= 16) Then ByteNum = 7
                 If ReadLen > 16 Then ByteNum = ReadLen \ 8 + IIf((ReadLen Mod 8) <> 0, 1, 0) + 5
-                num = ByteNum - 5
+                ByteNo = ByteNum - 5
                 pos = 3
             ElseIf FunNum = 3 Or FunNum = 4 Then
                 ByteNum = ReadLen * 2 + 5
-                num = ByteNum - 5
+                ByteNo = ByteNum - 5
                 pos = 3
             ElseIf FunNum = 5 Then
                 ByteNum = 8 '读取线圈/开关量
-                num = ByteNum - 6
+                ByteNo = ByteNum - 6
                 pos = 4
             ElseIf FunNum = 6 Then
                 ByteNum = 8 '写单个寄存器
-                num = ByteNum - 6
+                ByteNo = ByteNum - 6
                 pos = 4
             End If
         Else
             ' A caller-supplied length for FunNum 12 is taken as 4 bytes of overhead, with data
             ' from pos 2.
             If FunNum = 12 Then
-                num = ByteNum - 4
+                ByteNo = ByteNum - 4
                 pos = 2
             Else
-                num = ByteNum - 5
+                ByteNo = ByteNum - 5
                 pos = 3
             End If
         End If
@@ -780,14 +780,14 @@ Read:
         Next
         ' Grows InData to hold this chunk at offset StartAddrTemp while keeping earlier chunks.
         ' This runs even when the CRC check below fails.
-        ReDim Preserve InData((num + 1) \ 2 - 1 + StartAddrTemp)
+        ReDim Preserve InData((ByteNo + 1) \ 2 - 1 + StartAddrTemp)
         ' The CRC covers every byte but the last two, which hold it low byte first.
         If (A(ByteNum - 2) = CRCL) And (A(ByteNum - 1) = CRCH) Then
-            For DataNum = 0 To num - 1 Step 2
+            For DataNum = 0 To ByteNo - 1 Step 2
                 ' Registers arrive high byte first, and each pair is packed into one UShort.
                 InData(DataNum / 2 + StartAddrTemp) = A(DataNum + pos)
                 ' An odd last byte (a coil read) is packed high with a zero low byte.
-                InData(DataNum / 2 + StartAddrTemp) = (InData(DataNum / 2 + StartAddrTemp) << 8) + IIf(DataNum + 1 < num, A(DataNum + pos + 1), 0)
+                InData(DataNum / 2 + StartAddrTemp) = (InData(DataNum / 2 + StartAddrTemp) << 8) + IIf(DataNum + 1 < ByteNo, A(DataNum + pos + 1), 0)
             Next
             flag = True
         End If
