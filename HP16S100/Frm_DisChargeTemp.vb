@@ -5,7 +5,7 @@ Public Class Frm_DisChargeTemp
         Call Linguister()
         Call ReadValue()
     End Sub
-    Private Sub Fem_DisChargeTemp_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Frm_DisChargeTemp_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Call WriteValue()
     End Sub
     ''' <summary>

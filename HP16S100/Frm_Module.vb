@@ -2,7 +2,7 @@ Imports NorleNix
 
 Public Class Frm_Module
   Private Const charSet As String = "0123456789" '密码只能输入数字
-  Private isOpen1 As Boolean = False
+  Private isOpen As Boolean = False
   Dim Mod_1_Str_CN As String = "模式1:充电加热,结合充电低温保护状态和电芯温度开启和关闭加热"
   Dim Mod_1_Str_EN As String = "Mode 1: For heating during charging, it will start and stop based on the low temperature protection status and temperature of battery cell."
   Dim Mod_2_Str_CN As String = "模式2:对于充电加热,结合充电低温保护状态开启和关闭加热;对于放电加热,结合电芯温度和电芯电压开启和关闭加热"
@@ -202,12 +202,12 @@ Public Class Frm_Module
     End If
   End Sub
   Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.Click
-    If isOpen1 Then
-      isOpen1 = False
+    If isOpen Then
+      isOpen = False
       PictureBox1.Image = My.Resources.闭眼
       TextBox1.PasswordChar = "*"
     Else
-      isOpen1 = True
+      isOpen = True
       PictureBox1.Image = My.Resources.睁眼
       ' Setting this to Nothing makes it character 0, which shows the text in plain form.
       TextBox1.PasswordChar = Nothing '字符0不打印

@@ -103,7 +103,7 @@ Public Class Frm_DataAnalysis
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
             Dim Filename As String
-            Dim FilePath As Integer
+            Dim FileNum As Integer
             Dim i As Integer = 0
             ' Same rule as the cell click: with no rows there is nothing to export.
             If DataGridView1.Rows.Count = 0 Then
@@ -123,16 +123,16 @@ Public Class Frm_DataAnalysis
             End If
             Filename = SaveFileDialog.FileName
 
-            FilePath = FreeFile()
+            FileNum = FreeFile()
             ' Output mode replaces any existing file.
-            FileOpen(FilePath, Filename, OpenMode.Output)
+            FileOpen(FileNum, Filename, OpenMode.Output)
             Dim CellContent As String
             ' Each field, including the last, gets a trailing comma, and values are written
             ' without quoting.
             For i = 0 To DataGridView1.Columns.Count - 1
-                Print(FilePath, DataGridView1.Columns(i).HeaderText + ",")
+                Print(FileNum, DataGridView1.Columns(i).HeaderText + ",")
             Next
-            Print(FilePath, vbCrLf)
+            Print(FileNum, vbCrLf)
             Dim j As Integer
             For i = 0 To DataGridView1.Rows.Count - 1
                 For j = 0 To DataGridView1.Columns.Count - 1
@@ -143,12 +143,12 @@ Public Class Frm_DataAnalysis
                     Catch ex As Exception
                         CellContent = ""
                     End Try
-                    Print(FilePath, CellContent + ",")
+                    Print(FileNum, CellContent + ",")
                 Next
-                Print(FilePath, vbCrLf)
+                Print(FileNum, vbCrLf)
 
             Next
-            FileClose(FilePath)
+            FileClose(FileNum)
             MsgBox(Info(info_Text.保存历史记录成功), MsgBoxStyle.Information, Info(info_Text.提示))
         Catch ex As Exception
             MsgBox(ex.ToString)
