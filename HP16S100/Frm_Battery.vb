@@ -88,7 +88,7 @@ Public Class Frm_Battery
 
     '多语言设置
     Private Sub Linguister()
-        ' The Turkish branch sets nothing, so the designer's Chinese text stays.
+        ' The 繁体中文 branch sets nothing, so the designer's Chinese text stays.
         If Common.Language = Common._Language.简体中文 Then
 
             GroupBox1.Text = "电池模块"

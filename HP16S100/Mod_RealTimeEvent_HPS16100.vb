@@ -17,7 +17,7 @@ Module Mod_RealTimeEvent_HPS16100
 
     ''' <summary>
     ''' The order and count of these names (42) must match the row built in AddrealTimeList.
-    ''' Language selects this array, the Chinese_TW one or the English one.
+    ''' Language selects this array, the _TW one or the _E one.
     ''' </summary>
     Public RealTimeEvent_Item_C() As String = New String() {"序号", "日期", "告警", "保护", "故障", "总电池电压", "总电流", "SOC", "SOH", "剩余容量", "满充容量", "循环次数",
                                                              "单体最高电压", "单体最低电压", "最高电压编号", "最低电压编号", "最高温度", "最低温度", "最高温度编号", "最低温度编号", "单体电压1", "单体电压2",

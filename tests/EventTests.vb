@@ -1,4 +1,4 @@
-''' <summary>Issue 7: history (Frm_Event, Cases 7/8), real-time records (OnRealTimeEvent) and the black box (Frm_DataAnalysis, Cases 10/11) against the module's stand-in.</summary>
+''' <summary>History (Frm_Event, Cases 7/8), real-time records (OnRealTimeEvent) and the black box (Frm_DataAnalysis, Cases 10/11) against the module's stand-in.</summary>
 <Collection("Module")>
 Public Class EventTests
     Implements IDisposable
