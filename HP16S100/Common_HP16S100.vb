@@ -465,20 +465,15 @@ fault:
         NorleNix.Common.debugPrint("#######开机界面操作")
 
         Dim SData() As Byte
-        Dim FrameOffset, C, FrameLen, indexSub, ByteNo, indexData As UInt16
+        Dim FrameOffset, FrameLen, indexSub, indexData As UInt16
         Dim Flag As Boolean
-        Dim Trial, Indexs As Byte
-        Dim PosY As Integer
+        Dim Trial As Byte
 
         NorleNix.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "ReadWritePic功能码" & FunNum & "起始地址" & vbTab & StartAddr & "长度" & DataLeng & "内容" & ByteNum)
         ReDim SData(0)
-        C = 0
         Trial = 3
-        Indexs = 3
-        ByteNo = 0
 
         FrameOffset = 0
-        PosY = DataLeng
         On Error GoTo fault
         Com_Hold = True
 
@@ -996,7 +991,6 @@ ReWriteAll:
             MaxLen = 120
         End If
 
-        ReadLen = MaxLen
         ' ReadLen always equals DataLeng here, so the request is never split.
         ReadLen = DataLeng
 
