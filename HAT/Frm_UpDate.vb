@@ -197,7 +197,6 @@ Public Class Frm_UpDate
         Dim request As Net.HttpWebRequest
         Dim response As Net.HttpWebResponse
         TreeView1.Nodes.Clear()
-        Dim client As New Net.WebClient
         Const TimeOutValue As Int32 = 3
         Try
             If My.Computer.Network.IsAvailable Then
@@ -249,7 +248,6 @@ Public Class Frm_UpDate
             Return ReturnInfo.网络连接失败
         Finally
             If response IsNot Nothing Then response.Close()
-            client.Dispose()
         End Try
 
     End Function

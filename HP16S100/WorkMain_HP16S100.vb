@@ -12,7 +12,6 @@ Module WorkMain_HP16S100
     Public Sub Main_BigCycle()
 
         Dim i, k As Integer
-        Dim uiTemp As UInt32
         Dim ucTemp As UInt16
         Dim FrmTemp As Frm_DataAnalysis
 
@@ -522,7 +521,6 @@ Module WorkMain_HP16S100
                             ProgressBar.Visible = False
                             Exit Sub
                         Case Else
-                            uiTemp = ComCmd.WriteJZData
                             If JZAddrUsed Then
                                 For i = 0 To JZDataBuf.Length - 1
                                     ' &HFFFF marks an entry that is skipped, so that value itself
