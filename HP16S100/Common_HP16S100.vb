@@ -757,32 +757,32 @@ fault:
     ''' multiple 0.5 gives "2.5s".
     ''' </summary>
     Public Function DisTime(ByVal Sec As UInt32, Optional ByVal multiple As Decimal = 1) As String
-        Dim Sec1 As Decimal = multiple * Sec
-        If Sec1 < 60 Then
-            Return (Sec1) & "s"
-        ElseIf Sec1 < 3600 Then
-            If Sec1 Mod 60 = 0 Then
-                Return Int(Sec1) \ 60 & "min "
+        Dim ScaledSec As Decimal = multiple * Sec
+        If ScaledSec < 60 Then
+            Return (ScaledSec) & "s"
+        ElseIf ScaledSec < 3600 Then
+            If ScaledSec Mod 60 = 0 Then
+                Return Int(ScaledSec) \ 60 & "min "
             Else
-                Return Int(Sec1) \ 60 & "min " & (Sec1 Mod 60) & "s"
+                Return Int(ScaledSec) \ 60 & "min " & (ScaledSec Mod 60) & "s"
             End If
-        ElseIf Sec1 < 86400 Then
-            If Int(Sec1 Mod 3600) \ 60 = 0 Then
-                If Sec1 Mod 3600 Mod 60 = 0 Then
-                    Return Int(Sec1) \ 3600 & "h "
+        ElseIf ScaledSec < 86400 Then
+            If Int(ScaledSec Mod 3600) \ 60 = 0 Then
+                If ScaledSec Mod 3600 Mod 60 = 0 Then
+                    Return Int(ScaledSec) \ 3600 & "h "
                 Else
-                    Return Int(Sec1) \ 3600 & "h " & (Sec1 Mod 3600) Mod 60 & "s"
+                    Return Int(ScaledSec) \ 3600 & "h " & (ScaledSec Mod 3600) Mod 60 & "s"
                 End If
             Else
-                If Sec1 Mod 3600 Mod 60 = 0 Then
-                    Return Int(Sec1) \ 3600 & "h " & Int(Sec1 Mod 3600) \ 60 & "min "
+                If ScaledSec Mod 3600 Mod 60 = 0 Then
+                    Return Int(ScaledSec) \ 3600 & "h " & Int(ScaledSec Mod 3600) \ 60 & "min "
                 Else
-                    Return Int(Sec1) \ 3600 & "h " & Int(Sec1 Mod 3600) \ 60 & "min " & (Sec1 Mod 3600) Mod 60 & "s"
+                    Return Int(ScaledSec) \ 3600 & "h " & Int(ScaledSec Mod 3600) \ 60 & "min " & (ScaledSec Mod 3600) Mod 60 & "s"
                 End If
 
             End If
         Else
-            Return Int(Sec1) \ 86400 & "d " & Int(Sec1 Mod 86400) \ 3600 & "h " & Int(Sec1 Mod 86400 Mod 3600) \ 60 & "min " & Sec1 Mod 86400 Mod 3600 Mod 60 & "s"
+            Return Int(ScaledSec) \ 86400 & "d " & Int(ScaledSec Mod 86400) \ 3600 & "h " & Int(ScaledSec Mod 86400 Mod 3600) \ 60 & "min " & ScaledSec Mod 86400 Mod 3600 Mod 60 & "s"
         End If
     End Function
 
@@ -1428,21 +1428,21 @@ fault:
     ''' </summary>
     Public Sub debugPrint(ByVal msg As String, Optional ByVal exceptionFlag As Boolean = False)
         Dim logFilePath As String = ""
-        Dim EerrorFilePath As String = ""
+        Dim errorFilePath As String = ""
         If exceptionFlag Or debugLogFile Then
             logFilePath = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData + "\Log.txt"
-            EerrorFilePath = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData + "\Error.txt"
+            errorFilePath = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData + "\Error.txt"
         End If
 
         If exceptionFlag And debugException Then
             System.Diagnostics.Debug.Print(msg)
             Try
                 '如果Error.txt文件大于0.5MB，则复制至“Error”名称加当前时间的文件
-                If File.Exists(EerrorFilePath) AndAlso FileLen(EerrorFilePath) > 512 * 1024 Then
-                    FileCopy(EerrorFilePath, EerrorFilePath + Format(Now(), "yyyyMMddHHmmss").ToString & ".txt")
-                    File.Create(EerrorFilePath).Close()
+                If File.Exists(errorFilePath) AndAlso FileLen(errorFilePath) > 512 * 1024 Then
+                    FileCopy(errorFilePath, errorFilePath + Format(Now(), "yyyyMMddHHmmss").ToString & ".txt")
+                    File.Create(errorFilePath).Close()
                 End If
-                File.AppendAllText(EerrorFilePath, msg + vbCrLf)
+                File.AppendAllText(errorFilePath, msg + vbCrLf)
 
                 If File.Exists(logFilePath) Then
                     '如果Log.txt文件大于0.5MB，则复制至“Log”名称加当前时间的文件

@@ -90,10 +90,10 @@ Module Mod_Curve
                         ' A point is written "(X,Y)". "(5,20)" splits into "(5" and "20)", giving
                         ' X = 5 and Y = 20. Text without a comma, or with a non-integer part,
                         ' throws here.
-                        Dim aa As String() = cN.InnerText.Split(New Char() {","c})
+                        Dim xy As String() = cN.InnerText.Split(New Char() {","c})
 
-                        CurveInfo.PointXY(N).X = CInt(aa(0).Replace("(", ""))
-                        CurveInfo.PointXY(N).Y = CInt(aa(1).Replace(")", ""))
+                        CurveInfo.PointXY(N).X = CInt(xy(0).Replace("(", ""))
+                        CurveInfo.PointXY(N).Y = CInt(xy(1).Replace(")", ""))
                         N += 1
                     Next
                     CurveInfo.CurveNode = L_Node
